@@ -1,0 +1,2 @@
+Partial Class dsNetwork
+End Class
