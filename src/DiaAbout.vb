@@ -26,7 +26,7 @@ Public NotInheritable Class DiaAbout
         End If
         ' Revision is left out, so 5.2.1043.0 shows "Version: 5.2     Build:1043".
         lblVersion.Text = "Version: " & CType(FullName.Version.Major, String) & "." & CType(FullName.Version.Minor, String) & "     Build:" & FullName.Version.Build
-        lblDataPathValue.Text = System.IO.Path.GetDirectoryName(tpDataPath.Database())
+        lblDataPathValue.Text = System.IO.Path.GetDirectoryName(tpDataPath.Database)
         lblAppPathValue.Text = System.IO.Path.GetDirectoryName(assemblyInfo.Location)
         lblComputerName.Text = System.Windows.Forms.SystemInformation.ComputerName
 
@@ -41,9 +41,9 @@ Public NotInheritable Class DiaAbout
         Dim firstName As String
         Dim lastName As String
         Dim serialNo As String
-        firstName = tpSysInfo.FirstName()
-        lastName = tpSysInfo.LastName()
-        company = tpSysInfo.Company()
+        firstName = tpSysInfo.FirstName
+        lastName = tpSysInfo.LastName
+        company = tpSysInfo.Company
         serialNo = tpSysInfo.SN
 
         ' Remote installations hide the holder labels. Otherwise the name overwrites the company

@@ -111,7 +111,7 @@ Partial Public Class FrmKeypad
 
                 Else
                     ' Update the connection string to the database selected or found in the registry
-                    My.Settings("tpDataConnectionString") = TPChangeDatabaseDataSource(My.Settings("tpDataConnectionString"), tpDataPath.Database)
+                    My.Settings("TPDataConnectionString") = TPChangeDatabaseDataSource(My.Settings("TPDataConnectionString"), tpDataPath.Database)
 
                     ' Load all connection strings for the main database
                     LoadMainConnectionStrings()
@@ -2603,6 +2603,13 @@ Partial Public Class FrmKeypad
                 tmrMinimize.Interval = 10000
                 tmrMinimize.Enabled = True
             End If
+        End If
+    End Sub
+
+    Private Sub FrmKeypad_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            IsDragging = True
+            ClickedPoint = New Point(e.X, e.Y)
         End If
     End Sub
 

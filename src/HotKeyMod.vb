@@ -7,6 +7,13 @@ Module HotKeyMod
     Public Const MOD_SHIFT = &H4
     Public Const WM_HOTKEY = &H312
 
+    Public Enum KeyModifiers
+        NoMod = 0
+        Alt = MOD_ALT
+        Control = MOD_CONTROL
+        Shift = MOD_SHIFT
+    End Enum
+
     ''' <summary>
     ''' Returns zero on failure, for example when another application already holds that key
     ''' combination.
