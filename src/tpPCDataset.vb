@@ -235,11 +235,13 @@ Namespace TPDataSetTableAdapters
         Inherits tpDataTableAdapter
 
         ''' <summary>
-        ''' The profile's punches counted (CalcAsTransDate) from fromDate to toDate, the latest first,
-        ''' in the order tpCalcProfile totals them; of two at the same counted time, the later punched.
+        ''' The profile's punches counted (CalcAsTransDate) from fromDate, the start of a week, and
+        ''' punched (TransDate) up to toDate, so that a punch snapped or rounded past toDate is kept.
+        ''' The latest first, in the order tpCalcProfile totals them; of two counted at the same time,
+        ''' the one punched later.
         ''' </summary>
         Public Function FillByLastRecord(ByVal table As DataTable, ByVal ptrProfile As Double, ByVal fromDate As Date, ByVal toDate As Date) As Integer
-            Return FillTable(table, "SELECT * FROM tblTransactions WHERE ptrProfile = ? AND CalcAsTransDate BETWEEN ? AND ? " & _
+            Return FillTable(table, "SELECT * FROM tblTransactions WHERE ptrProfile = ? AND CalcAsTransDate >= ? AND TransDate <= ? " & _
                              "ORDER BY CalcAsTransDate DESC, TransDate DESC", ptrProfile, fromDate, toDate)
         End Function
 

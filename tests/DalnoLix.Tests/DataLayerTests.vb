@@ -21,25 +21,28 @@ Public Class DataLayerTests
     End Function
 
     <Fact>
-    Public Sub LastRecordGivesTheProfilesPunchesInTheSpanLatestFirst()
+    Public Sub LastRecordGivesTheProfilesPunchesOfTheWeekSoFarLatestFirst()
         Dim weekStart As New Date(2024, 3, 4, 6, 0, 0)
+        Dim lookup As Date = weekStart.AddDays(3)
         Punch(1, 7, weekStart.AddSeconds(-1), weekStart.AddSeconds(-1))
-        Punch(2, 7, weekStart, weekStart)
-        Punch(3, 7, weekStart.AddDays(2).AddHours(11), weekStart.AddDays(2).AddHours(11))
-        Punch(4, 7, weekStart.AddDays(1).AddHours(2), weekStart.AddDays(1).AddHours(2))
+        ' An IN punched before the week starts and snapped to its start counts in the week.
+        Punch(2, 7, weekStart, weekStart.AddMinutes(-5))
+        Punch(3, 7, weekStart.AddDays(1).AddHours(2), weekStart.AddDays(1).AddHours(2))
         ' Two punches rounded to the same counted time: the one punched later is the latest.
-        Punch(5, 7, weekStart.AddDays(1).AddHours(3), weekStart.AddDays(1).AddHours(2).AddMinutes(59))
-        Punch(6, 7, weekStart.AddDays(1).AddHours(3), weekStart.AddDays(1).AddHours(3).AddMinutes(4))
-        Punch(7, 7, weekStart.AddDays(7).AddSeconds(1), weekStart.AddDays(7).AddSeconds(1))
+        Punch(4, 7, weekStart.AddDays(1).AddHours(5), weekStart.AddDays(1).AddHours(4).AddMinutes(59))
+        Punch(5, 7, weekStart.AddDays(1).AddHours(5), weekStart.AddDays(1).AddHours(5).AddMinutes(4))
+        ' Punched before the lookup but rounded up past it: still the latest punch.
+        Punch(6, 7, lookup.AddMinutes(10), lookup.AddMinutes(-2))
+        Punch(7, 7, lookup.AddHours(1), lookup.AddHours(1))
         Punch(8, 9, weekStart.AddDays(1), weekStart.AddDays(1))
 
         Dim ds As New TPDataSet()
         Dim ta As New TPDataSetTableAdapters.tblTransactionsTableAdapter()
-        ta.FillByLastRecord(ds.tblTransactions, 7, weekStart, weekStart.AddDays(7))
-        Assert.Equal(New Object() {3.0, 6.0, 5.0, 4.0, 2.0}, Column(ds.tblTransactions, "idxTransaction"))
+        ta.FillByLastRecord(ds.tblTransactions, 7, weekStart, lookup)
+        Assert.Equal(New Object() {6.0, 5.0, 4.0, 3.0, 2.0}, Column(ds.tblTransactions, "idxTransaction"))
 
         ' ClearBeforeFill: a second lookup replaces the rows.
-        ta.FillByLastRecord(ds.tblTransactions, 9, weekStart, weekStart.AddDays(7))
+        ta.FillByLastRecord(ds.tblTransactions, 9, weekStart, lookup)
         Assert.Equal(New Object() {8.0}, Column(ds.tblTransactions, "idxTransaction"))
     End Sub
 
