@@ -45,8 +45,6 @@ Namespace TPViewTableAdapters
     ''' Nothing have no class here.
     ''' </summary>
     Public Class TableAdapterManager
-        Inherits System.ComponentModel.Component
-
         Public Enum UpdateOrderOption
             InsertUpdateDelete = 0
         End Enum
