@@ -1102,7 +1102,7 @@ Partial Public Class FrmKeypad
         rowTrans("Snapped") = False
         ' Without snapping, CalcAsTransDate keeps the Now set by tpInsertTrans. Rounding below
         ' applies either way, on top of any snap.
-        If Me.taProfile.GetSnapToEnable(idxProfile <> 0) Then
+        If Me.taProfile.GetSnapToEnable(idxProfile) Then
             rowTrans("CalcAsTransDate") = TPResolveSnapTo2(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
         End If
 
@@ -1306,7 +1306,7 @@ Partial Public Class FrmKeypad
         dsiTC = rowTrans("PtrCompany")
 
         rowTrans("Snapped") = False
-        If Me.taProfile.GetSnapToEnable(idxProfile <> 0) Then
+        If Me.taProfile.GetSnapToEnable(idxProfile) Then
             rowTrans("CalcAsTransDate") = TPResolveSnapTo2(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
         End If
 
