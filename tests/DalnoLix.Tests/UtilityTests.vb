@@ -97,6 +97,36 @@ Public Class UtilityTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Through the database: the profile's auto lunch and week come from its row and its shift,
+    ''' and an OUT counted a little past now (snapped or rounded) is totalled and saved too.
+    ''' </summary>
+    <Fact>
+    Public Sub CalcProfileSavesTheTotals()
+        Dim folder As String = TestDatabase.Create()
+        Dim db As String = folder & DataFile
+        Try
+            Insert(db, "tblShift", "idxShift, WeekDefinition, TimePeriod", 14, 0, #12:00:00 AM#)
+            Insert(db, "tblProfile", "idxProfile, PtrShift, AutoLunch, AutoLunchTime", 7, 14, True, 30)
+            Dim punches = {New With {.Idx = 1, .Status = 1, .Time = Now.AddMinutes(-600)}, New With {.Idx = 2, .Status = 0, .Time = Now.AddMinutes(5)}}
+            For Each p In punches
+                Insert(db, "tblTransactions", "idxTransaction, ptrProfile, Status, CalcAsTransDate, TransDate, TransTotal, WeekTotal, AutoLunchValue",
+                       p.Idx, 7, p.Status, p.Time, p.Time, 0, 0, 0)
+            Next
+            tpUtilityMod.TPTimeBeforeAutoLunch = 300
+
+            tpUtilityMod.tpCalcProfile(7)
+
+            Dim total As Func(Of String, Integer, Object) = Function(c, idx) Scalar(db, "SELECT " & c & " FROM tblTransactions WHERE idxTransaction = ?", idx)
+            Assert.Equal(CLng(TP_TotalValues.Dash), total("TransTotal", 1))
+            Assert.Equal(605L - 2 * 30, total("TransTotal", 2))
+            Assert.Equal(60L, total("AutoLunchValue", 2))
+            Assert.Equal(605L - 2 * 30, total("WeekTotal", 2))
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SecureFileRoundTrip()
         Dim file As String = Path.GetTempFileName()
