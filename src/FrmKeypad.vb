@@ -554,6 +554,7 @@ Partial Public Class FrmKeypad
             If dt.Rows.Count = 0 Then
                 Dim diagSN As New DiaSerialNumber
                 diagSN.ShowDialog()
+                diagSN.Dispose()
                 If diagSN.DialogResult = Windows.Forms.DialogResult.Cancel Then
                     Success = False
                 Else
@@ -568,6 +569,7 @@ Partial Public Class FrmKeypad
                 ' Display PC License Registration Form and get the product key
                 Dim diagSN As New DiaSerialNumber
                 diagSN.ShowDialog()
+                diagSN.Dispose()
                 If diagSN.DialogResult = Windows.Forms.DialogResult.Cancel Then
                     Success = False
                 Else
