@@ -191,11 +191,11 @@ Partial Class DiaViewTrans
         '
         'ColAutoLunch
         '
-        Me.ColAutoLunch.DataPropertyName = "ColAutoLunchValue"
+        Me.ColAutoLunch.DataPropertyName = "AutoLunchValue"
         DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.ColAutoLunch.DefaultCellStyle = DataGridViewCellStyle18
         Me.ColAutoLunch.HeaderText = "Lunch"
-        Me.ColAutoLunch.Name = "ColAutoLunch"
+        Me.ColAutoLunch.Name = "ColAutoLunchValue"
         Me.ColAutoLunch.ReadOnly = True
         Me.ColAutoLunch.Width = 43
         '

@@ -8,7 +8,7 @@ Public Class TPView
     Inherits DataSet
 
     Public ReadOnly tblTransactions As DataTable = tpAddTable(Me, "tblTransactions", _
-        "Status INTEGER, TransDate DATETIME, CalcAsTransDate DATETIME, TimeAmount INTEGER, TransType INTEGER, " & _
+        "Status INTEGER, TransDate DATETIME, CalcAsTransDate DATETIME, TimeAmount INTEGER, AutoLunchValue INTEGER, TransType INTEGER, " & _
         "TransTotal INTEGER, DailyTotal INTEGER, WeekTotal INTEGER, RunningTotal INTEGER, RegularTime INTEGER, " & _
         "OT1 INTEGER, RegularTotal INTEGER, OT1Total INTEGER, OnTimeStatus INTEGER, StationName TEXT, " & _
         "Inserted YESNO, Modified YESNO, NameCompany TEXT, NameDepartment TEXT, NameLocation TEXT, NameShift TEXT")
@@ -21,7 +21,7 @@ Namespace TPViewTableAdapters
 
         ''' <summary>The profile's punches in the order they count (CalcAsTransDate).</summary>
         Public Function FillByPtrProfile(ByVal table As DataTable, ByVal ptrProfile As Double) As Integer
-            Return FillTable(table, "SELECT t.Status, t.TransDate, t.CalcAsTransDate, t.TimeAmount, t.TransType, t.TransTotal, " & _
+            Return FillTable(table, "SELECT t.Status, t.TransDate, t.CalcAsTransDate, t.TimeAmount, t.AutoLunchValue, t.TransType, t.TransTotal, " & _
                 "t.DailyTotal, t.WeekTotal, t.RunningTotal, t.RegularTime, t.OT1, t.RegularTotal, t.OT1Total, t.OnTimeStatus, " & _
                 "t.StationName, t.Inserted, t.Modified, c.NameCompany, d.NameDepartment, l.NameLocation, s.NameShift " & _
                 "FROM (((tblTransactions AS t LEFT JOIN tblCompany AS c ON t.ptrCompany = c.idxCompany) " & _
