@@ -2025,6 +2025,7 @@ Partial Public Class FrmKeypad
         If tpPC.EnablePassword Then
             Dim diagPassword As New DiaPassword
             diagPassword.ShowDialog()
+            diagPassword.Dispose()
             If diagPassword.DialogResult = Windows.Forms.DialogResult.Cancel Then Exit Sub
         End If
 
