@@ -16,10 +16,16 @@ if [ -z "${DISPLAY:-}" ]; then
     sleep 1
 fi
 dotnet build tests/DalnoLix.Tests/DalnoLix.Tests.vbproj -nologo -v:q || exit 1
-out=$(mktemp -d)
-HOME="$out" MONO_IOMAP=all mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe \
-    src/bin/Debug/DalnoLix.Tests.dll -parallel none -noshadow -xml "$out/results.xml"
-rc=$?
+# Mono's Windows Forms now and then fails to open the X display when it first starts in a process
+# ("Could not open display"); that failure is the same for every test of that run, so the run is
+# made again, up to three times in all. Any other failure stands.
+for attempt in 1 2 3; do
+    out=$(mktemp -d)
+    HOME="$out" MONO_IOMAP=all mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe \
+        src/bin/Debug/DalnoLix.Tests.dll -parallel none -noshadow -xml "$out/results.xml" 2>&1 | tee "$out/log"
+    rc=${PIPESTATUS[0]}
+    grep -q "Could not open display" "$out/log" || break
+done
 python3 - "$out/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 a = ET.parse(sys.argv[1]).getroot().find("assembly")
