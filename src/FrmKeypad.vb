@@ -258,8 +258,8 @@ Partial Public Class FrmKeypad
 
         If tpDataPath.Cloud = True Then
             Try
-                ' A path the watcher rejects is ignored here.
-                fswProperties.Path = tpDataPath.CloudPCPath
+                ' A path the watcher rejects is ignored here. Mono's watcher reads no backslashes.
+                fswProperties.Path = tpDataPath.CloudPCPath.Replace("\", Path.DirectorySeparatorChar)
             Catch
             End Try
 
@@ -1250,8 +1250,8 @@ Partial Public Class FrmKeypad
 
     ''' <summary>
     ''' Appends TransStr to this PC's transaction file under CloudPCPath. Secure mode reads and
-    ''' rewrites the whole file through tpReadSecureFile and tpWriteSecureFile, after removing the
-    ''' line break. Plain mode rereads the .csv and writes it back with the new line at the end. A
+    ''' rewrites the whole file through tpReadSecureFile and tpWriteSecureFile, and plain mode
+    ''' rereads the .csv and writes it back; either way the new line goes at the end. A
     ''' secure read or write failure only shows a message, and the caller still updates the status
     ''' file.
     ''' </summary>
@@ -1265,7 +1265,7 @@ Partial Public Class FrmKeypad
                 MsgBox("Error Opening or Reading the file " & filename)
                 Exit Sub
             Else
-                header = header & TransStr.Replace(vbNewLine, "")
+                header = header & TransStr
                 If Not tpWriteSecureFile(filename, header) Then
                     MsgBox("Error writing the file " & filename)
                     Exit Sub
@@ -2487,12 +2487,12 @@ Partial Public Class FrmKeypad
 
 
     ''' <summary>
-    ''' Scans tpiButtonArray up to the entry whose UID is -1, which must be present to end the scan.
-    ''' A badge matches when the stored value contains iB.
+    ''' Scans every slot of tpiButtonArray, which tpFilliButtonArray fills sparsely; an unused slot
+    ''' (UID -1) holds no badge. A badge matches when the stored value contains iB.
     ''' </summary>
     Function tpGetUserCloudRecordiButton(ByVal iB As String) As Boolean
         Dim i As Integer = 0
-        While tpiButtonArray(i).UID <> -1
+        While i <= tpiButtonArray.GetUpperBound(0)
             If tpiButtonArray(i).iButton.Contains(iB) Then
                 Return tpGetUserCloudRecordByUserID(tpiButtonArray(i).UID.ToString)
             End If

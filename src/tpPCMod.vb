@@ -923,7 +923,7 @@ Module tpPCMod
                     ElseIf ErrMsg = "Eval" Then
                         ' An evaluation serial shows the serial dialog. On acceptance the current
                         ' tpPC options are written back to the cloud Properties file.
-                        tpGetPCOptionsFromCloud(tpRegistryMod.tpDataPath.CloudPCPath & "\Properties.txt")
+                        tpGetPCOptionsFromCloud(tpRegistryMod.tpDataPath.CloudPCPath & "\Properties")
                         dia = New DiaSerialNumber()
                         dia.ShowDialog()
                         dia.Dispose()
@@ -935,7 +935,7 @@ Module tpPCMod
                         End If
 
                     ElseIf ErrMsg = "Invalid" Then
-                        tpGetPCOptionsFromCloud(tpRegistryMod.tpDataPath.CloudPCPath & "\Properties.txt")
+                        tpGetPCOptionsFromCloud(tpRegistryMod.tpDataPath.CloudPCPath & "\Properties")
                         dia = New DiaSerialNumber()
                         dia.ShowDialog()
                         dia.Dispose()
@@ -963,7 +963,8 @@ Module tpPCMod
         Else 'file didn't exist
             ' With no PCL file at all, both the "New" marker and the Properties file are written
             ' once the dialog is accepted.
-            tpGetPCOptionsFromCloud(tpRegistryMod.tpDataPath.CloudPCPath & "\Properties.txt")
+            tpWriteDefaultPCPropertiesFile()
+            tpGetPCOptionsFromCloud(tpRegistryMod.tpDataPath.CloudPCPath & "\Properties")
             dia = New DiaSerialNumber()
             dia.ShowDialog()
             dia.Dispose()
