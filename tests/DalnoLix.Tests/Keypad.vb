@@ -19,7 +19,9 @@ Public Module Keypad
             Registry.CurrentUser.CreateSubKey(ProgramKey & "\Cloud").SetValue("CloudPath", folder.TrimEnd("/"c, "\"c))
             Registry.CurrentUser.CreateSubKey(ProgramKey & "\PC").SetValue("SendDataToCloud", "True")
         Else
-            Registry.CurrentUser.CreateSubKey(ProgramKey & "\DataPath").SetValue("0", folder)
+            ' Spelled as the program opens it: Mono keeps a key opened with and without the trailing
+            ' backslash apart, and the one left from an earlier start would hide this value.
+            Registry.CurrentUser.CreateSubKey(ProgramKey & "\DataPath\").SetValue("0", folder)
         End If
         Dim k As Global.DalnoLix.FrmKeypad = Global.DalnoLix.My.MyProject.Forms.FrmKeypad
         Answering(If(answer, AddressOf Evaluate), Sub() k.Show())
