@@ -280,7 +280,8 @@ Partial Public Class FrmKeypad
         If Not Directory.Exists(pcDir) Then Directory.CreateDirectory(pcDir)
         pcDir = Path.Combine(pcDir, tpGetComputerName())
         If Not Directory.Exists(pcDir) Then Directory.CreateDirectory(pcDir)
-        fswRefresh.Path = pcDir
+        ' Mono's watcher reads no backslashes, and Root may end in one.
+        fswRefresh.Path = pcDir.Replace("\", Path.DirectorySeparatorChar)
         fswRefresh.EnableRaisingEvents = True
     End Sub
 
