@@ -196,8 +196,7 @@ Public Class CloudJobTests
     Public Sub DataLocationSwitchesFromCloudToTheDatabaseAndStartsAgain()
         Dim k As Global.DalnoLix.FrmKeypad = Keypad.Start(Folder, cloud:=True, answer:=AddressOf PickSouth)
         Dim db As String = TestDatabase.Create()
-        TestDatabase.Insert(db & TestDatabase.DataFile, "tblSystem", "SerialNumber, RegistrationDate, FirstName, LastName, Company, Address1, Address2, City, State, PostalCode, Country, Email, Phone, TimeBeforeLunch", _
-                            "Eval", #1/1/2026#, "Ann", "Lee", "Acme", "1 Main St", "", "Springfield", "IL", "62701", "USA", "ann@example.com", "555-0100", 300)
+        TestDatabase.InsertEvaluationSystem(db & TestDatabase.DataFile)
 
         Keypad.Answering(Sub(f)
                              If TypeOf f Is Global.DalnoLix.DiaCloudLocationOptions Then

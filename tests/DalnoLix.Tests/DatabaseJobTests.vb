@@ -32,9 +32,7 @@ Public Class DatabaseJobTests
     Private Function Start(Optional ByVal job1 As Boolean = False, Optional ByVal userDefined1 As Boolean = False, _
                            Optional ByVal view As Boolean = False, Optional ByVal password As String = "", _
                            Optional ByVal snap As Boolean = True) As FrmKeypad
-        TestDatabase.Insert(Data, "tblSystem", "SerialNumber, RegistrationDate, FirstName, LastName, Company, Address1, Address2, City, State, PostalCode, Country, Email, Phone, " & _
-                            "TimeBeforeLunch, Job1Enable, UserDefined1Enable, Data1PromptText, Data1PromptLength", _
-                            "Eval", Today, "Ann", "Lee", "Acme", "1 Main St", "", "Springfield", "IL", "62701", "USA", "ann@example.com", "555-0100", 300, job1, userDefined1, "Job", 3)
+        TestDatabase.InsertEvaluationSystem(Data, job1, userDefined1)
         TestDatabase.Insert(Data, "tblCompany", "idxCompany, NameCompany, RoundingType, RoundingMinutes", 1, "Acme", 2, 15)
         TestDatabase.Insert(Data, "tblShift", "idxShift, NameShift, StartTime, EndTime, SnapToMinutes, WeekDefinition, TimePeriod", _
                             1, "Day", ShiftStart, ShiftStart.AddHours(3), 60, CInt(Today.DayOfWeek), Today)

@@ -13,8 +13,7 @@ Public Class StartTests
     ''' <summary>Starts the keypad on a new data folder with an evaluation system row.</summary>
     Private Function StartOnNewFolder(ByRef folder As String) As Global.DalnoLix.FrmKeypad
         folder = TestDatabase.Create()
-        TestDatabase.Insert(folder & TestDatabase.DataFile, "tblSystem", "SerialNumber, RegistrationDate, FirstName, LastName, Company, Address1, Address2, City, State, PostalCode, Country, Email, Phone, TimeBeforeLunch", _
-                            "Eval", #1/1/2026#, "Ann", "Lee", "Acme", "1 Main St", "", "Springfield", "IL", "62701", "USA", "ann@example.com", "555-0100", 300)
+        TestDatabase.InsertEvaluationSystem(folder & TestDatabase.DataFile)
         Return Keypad.Start(folder)
     End Function
 

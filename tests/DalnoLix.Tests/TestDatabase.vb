@@ -42,6 +42,17 @@ Public Module TestDatabase
         Scalar(file, "INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
     End Sub
 
+    ''' <summary>
+    ''' Inserts into the tpData.mdb file the tblSystem row of an evaluation installation (serial
+    ''' "Eval", auto lunch after 300 minutes), with the job or user-defined data prompt ("Job", three
+    ''' digits) switched on as asked.
+    ''' </summary>
+    Public Sub InsertEvaluationSystem(ByVal file As String, Optional ByVal job1 As Boolean = False, Optional ByVal userDefined1 As Boolean = False)
+        Insert(file, "tblSystem", "SerialNumber, RegistrationDate, FirstName, LastName, Company, Address1, Address2, City, State, PostalCode, Country, Email, Phone, " & _
+               "TimeBeforeLunch, Job1Enable, UserDefined1Enable, Data1PromptText, Data1PromptLength", _
+               "Eval", #1/1/2026#, "Ann", "Lee", "Acme", "1 Main St", "", "Springfield", "IL", "62701", "USA", "ann@example.com", "555-0100", 300, job1, userDefined1, "Job", 3)
+    End Sub
+
     ''' <summary>Runs sql on the file with values for its ? marks in order; returns the first value found.</summary>
     Public Function Scalar(ByVal file As String, ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Using cn As New SqliteConnection("Data Source=" & file & ";FailIfMissing=True")
