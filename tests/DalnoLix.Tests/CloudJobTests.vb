@@ -41,16 +41,26 @@ Public Class CloudJobTests
     End Sub
 
     ''' <summary>
-    ''' Makes this PC licensed in the PCL file and gives it a Properties file, as a PC that has run
-    ''' before has them.
+    ''' Gives this PC what an evaluation started today leaves behind: its PCL line, written as the
+    ''' licence dialog's Evaluate writes it, and a Properties file, as a PC that has run before has
+    ''' them. Then starts the program, which shows the licence dialog again; Evaluate answers it.
     ''' </summary>
-    Private Sub Licensed(ByVal secure As Boolean, ByVal pcLocation As Boolean)
+    Private Function StartEvaluated(ByVal secure As Boolean, ByVal pcLocation As Boolean) As Global.DalnoLix.FrmKeypad
         Directory.CreateDirectory(PCFolder)
-        File.WriteAllText(Path.Combine(Folder, "ZalvaRex_PC", "PCL"), PC & ",2705-00002-C1523-T046-0B00E" & vbCrLf)
+        Using dia As New Global.DalnoLix.DiaSerialNumber()
+            File.WriteAllText(Path.Combine(Folder, "ZalvaRex_PC", "PCL"), PC & ",Eval-00000-" & dia.EncryptDate() & "-T000-0A00A0" & vbCrLf)
+        End Using
         tpUtilityMod.tpWriteSecureFile(Path.Combine(PCFolder, "Properties"), String.Join(vbCrLf, _
             "COMPUTER NAME: " & PC, "ENABLE ID ENTRY: True", "ENABLE IN OUT: True", "ENABLE KEYPAD: True", _
             "ENABLE LOCATION: " & pcLocation, "SECURE: " & secure, "LOCATION: South", "CLOCK NAME: Front", ""))
-    End Sub
+        Dim licence As Boolean = False
+        Dim k As Global.DalnoLix.FrmKeypad = Keypad.Start(Folder, cloud:=True, answer:=Sub(f)
+                                                                                            licence = licence OrElse TypeOf f Is Global.DalnoLix.DiaSerialNumber
+                                                                                            Keypad.Evaluate(f)
+                                                                                        End Sub)
+        Assert.True(licence)
+        Return k
+    End Function
 
     ''' <summary>The Properties file of this PC, read back as the program reads it.</summary>
     Private Function Properties() As String
@@ -104,10 +114,9 @@ Public Class CloudJobTests
     <InlineData(False, False)>
     <InlineData(True, True)>
     Public Sub KeyedIDPunchesInAndOutIntoThePCTransactionFile(ByVal secure As Boolean, ByVal pcLocation As Boolean)
-        Licensed(secure, pcLocation)
         Dim userFile As String = Path.Combine(Folder, "0042.csv")
         Dim before() As String = File.ReadAllText(userFile).Split(","c)
-        Dim k As Global.DalnoLix.FrmKeypad = Keypad.Start(Folder, cloud:=True)
+        Dim k As Global.DalnoLix.FrmKeypad = StartEvaluated(secure, pcLocation)
         Dim t0 As Date = Now.AddMinutes(-1)
 
         Keypad.Type(k, "0042")
@@ -145,8 +154,7 @@ Public Class CloudJobTests
     <InlineData("0099")>
     <InlineData("0007")>
     Public Sub UnknownOrUnreadableUserIsRefused(ByVal id As String)
-        Licensed(False, False)
-        Dim k As Global.DalnoLix.FrmKeypad = Keypad.Start(Folder, cloud:=True)
+        Dim k As Global.DalnoLix.FrmKeypad = StartEvaluated(False, False)
         Dim before As String = File.ReadAllText(Path.Combine(Folder, "0007.csv"))
 
         Keypad.Answering(AddressOf Keypad.Evaluate, Sub() Keypad.Type(k, id & "+"))
@@ -160,8 +168,7 @@ Public Class CloudJobTests
     <InlineData(Badge, "Ann Lee")>
     <InlineData("0000000FFFFF", "Invalid Entry!")>
     Public Sub BadgeOnTheReaderShowsItsUser(ByVal id As String, ByVal name As String)
-        Licensed(False, False)
-        Dim k As Global.DalnoLix.FrmKeypad = Keypad.Start(Folder, cloud:=True)
+        Dim k As Global.DalnoLix.FrmKeypad = StartEvaluated(False, False)
         Dim reader As String = Path.Combine(Folder, "reader.txt")
         File.WriteAllText(reader, "01" & id & "5F")
         Environment.SetEnvironmentVariable("IBUTTON_READER", reader)
@@ -174,8 +181,7 @@ Public Class CloudJobTests
 
     <Fact>
     Public Sub PropertiesChangeInThePCFolderSwitchesToTheSmallDisplay()
-        Licensed(False, False)
-        Dim k As Global.DalnoLix.FrmKeypad = Keypad.Start(Folder, cloud:=True)
+        Dim k As Global.DalnoLix.FrmKeypad = StartEvaluated(False, False)
         Assert.True(k.Btn0.Visible)
 
         tpUtilityMod.tpWriteSecureFile(Path.Combine(PCFolder, "Properties"), Properties().Replace("ENABLE KEYPAD: True", "ENABLE KEYPAD: False"))
