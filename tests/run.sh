@@ -6,6 +6,7 @@ need=""
 command -v mono >/dev/null || need="$need mono-complete"
 command -v Xvfb >/dev/null || need="$need xvfb"
 command -v sqlite3 >/dev/null || need="$need sqlite3"
+dpkg -s fonts-crosextra-carlito >/dev/null 2>&1 || need="$need fonts-crosextra-carlito"
 if [ -n "$need" ]; then
     apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null || exit 1
 fi
