@@ -54,6 +54,7 @@ Public Class DataLocationOptions
                         If Not TPGetDataPath() Then
                             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                             Me.Close()
+                            Exit Sub
                         End If
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK
                         Me.Close()
@@ -81,6 +82,7 @@ Public Class DataLocationOptions
             If Not TPGetDataPath() Then
                 Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                 Me.Close()
+                Exit Sub
             End If
 
             Me.DialogResult = System.Windows.Forms.DialogResult.OK

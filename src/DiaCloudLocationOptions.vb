@@ -41,10 +41,12 @@ Public Class DiaCloudLocationOptions
     End Sub
 
     ''' <summary>
-    ''' Runs every 500 ms. Ok is enabled only while the typed folder contains ZalvaRex.Cloud.
+    ''' Runs every 500 ms. Ok is enabled only while the typed folder contains ZalvaRex.Cloud. Text
+    ''' with a character not allowed in paths gives no file name, so Ok stays off.
     ''' </summary>
     Private Sub tmrtpCloud_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrtpCloud.Tick
-        Dim strFile As String = Path.Combine(txtCloudPath.Text, "ZalvaRex.Cloud")
+        Dim strFile As String = ""
+        If txtCloudPath.Text.IndexOfAny(Path.GetInvalidPathChars()) < 0 Then strFile = Path.Combine(txtCloudPath.Text, "ZalvaRex.Cloud")
 
         If File.Exists(strFile) Then
             btnContinue.Enabled = True

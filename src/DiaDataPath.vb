@@ -23,7 +23,7 @@ Public Class DiaDataPath
 
 
 
-        tpDataPath.Root = Me.LblDefaultDataPath.Text       'set module var.
+        tpDataPath.Root = Me.LblDefaultDataPath.Text & "\"       'set module var.
         strSubKey = "Software\ZalvaRex Corporation\Time and Attendance IV"
         key = Registry.CurrentUser.OpenSubKey(strSubKey, True)
 
@@ -41,8 +41,8 @@ Public Class DiaDataPath
 
     Private Sub DiaDataPath_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        ' GetDirectoryName drops the last segment, so a Root of "C:\tpData\x" shows as
-        ' "C:\tpData".
+        ' Root ends in a backslash, which is all GetDirectoryName drops, so a Root of
+        ' "C:\tpData\" shows as "C:\tpData".
         Me.LblDefaultDataPath.Text = Path.GetDirectoryName(tpDataPath.Root)
         Me.FBDDataPath.SelectedPath = Me.LblDefaultDataPath.Text
 

@@ -40,7 +40,7 @@ Public Class DiaOptions
 
             ' Only "F1" to "F12" give a number after their first character. "Alt A" gives "lt A"
             ' and is skipped. The key codes run from &H70 for F1 up by one, so F10 is &H79.
-            If IsNumeric(cmbBoxHotKey.Text.Substring(1)) = True Then
+            If IsNumeric(Mid(cmbBoxHotKey.Text, 2)) = True Then
                 Select Case cmbBoxHotKey.Text.Substring(1)
                     Case 1
                         'F1
@@ -136,7 +136,7 @@ Public Class DiaOptions
                     .Item("EnableHoursDisplay") = chkDisplayHours.Checked
                     .Item("Location") = cboxLocation.Text
                     .Item("EnableLocation") = chkEnableLocation.Checked
-                    .Item("ClockName") = txtClockName.Text
+                    .Item("ClockName") = tpPCMod.tpPC.ClockName
 
                 End With
                 ta2700.Update(dt2700)
@@ -174,7 +174,7 @@ Public Class DiaOptions
                 Dim i As Integer
                 Dim iUSerID As Integer
                 For i = 0 To dgvUsers.Rows.Count - 1
-                    ' Only ticked users are inserted. Any exception ends the loop with no message,
+                    ' Only ticked users are inserted. Any exception ends the loop with a message,
                     ' and users after that point are not written.
                     If CBool(dgvUsers.Rows(i).Cells("colEnabled").Value) = True Then
                         ' colUserID holds padded text such as "0042", and CInt turns it back into
@@ -184,7 +184,7 @@ Public Class DiaOptions
                     End If
                 Next
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         Else
             tpWritePCPropertiesFile()
@@ -208,7 +208,7 @@ Public Class DiaOptions
         Me.Close()
     End Sub
     Private Sub DiaOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' If any assignment fails, every later one in this block is skipped without notice.
+        ' If any assignment fails, every later one in this block is skipped and the error shown.
         Try
             cboxDisplayKeypad.Checked = tpPCMod.tpPC.EnableKeypad
             chkViewTransactions.Checked = tpPCMod.tpPC.EnableViewTrans
@@ -230,8 +230,8 @@ Public Class DiaOptions
 
             chkCSV.Checked = Not tpPCMod.tpPC.Secure
 
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         If tpRegistryMod.tpDataPath.Cloud = False Then
@@ -262,10 +262,12 @@ Public Class DiaOptions
 
                 Next
                 chkSelectAll.Checked = CBool(dacsys.GetSelectAll)
-                chkUnSelectAll.Checked = Not chkSelectAll.Checked
+                ' Select All off is a mixed selection: both boxes stay off and the users keep the
+                ' boxes loaded above.
+                chkUnSelectAll.Checked = False
                 CheckAll()
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
 
@@ -410,8 +412,8 @@ Public Class DiaOptions
             cboxLocation.Enabled = True
             If tpPCMod.tpPC.Location.Trim <> "" Then
                 cboxLocation.Text = tpPCMod.tpPC.Location
-            Else
-                ' This needs at least one item in the list.
+            ElseIf cboxLocation.Items.Count > 0 Then
+                ' Load ticks the box before it fills the list, which is then still empty.
                 cboxLocation.SelectedIndex = 0
             End If
 

@@ -5,7 +5,7 @@ Public Class DiaRemoteLocation
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         ' The text box is visible only when no cloud locations were found. Otherwise the combo
-        ' text is stored as is, even when empty.
+        ' text is stored, and like the text box it may not be empty.
         If txtLocation.Visible Then
             If Not txtLocation.Text.Trim = "" Then
                 tpPC.Location = txtLocation.Text.Trim
@@ -13,8 +13,11 @@ Public Class DiaRemoteLocation
                 MsgBox("A Location must be specified!", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-        Else
+        ElseIf Not cboxLocation.Text.Trim = "" Then
             tpPC.Location = cboxLocation.Text.Trim
+        Else
+            MsgBox("A Location must be specified!", MsgBoxStyle.Exclamation)
+            Exit Sub
         End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

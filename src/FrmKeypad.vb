@@ -42,17 +42,17 @@ Partial Public Class FrmKeypad
 
     ''' <summary>
     ''' Relies on KeyPreview, set in the designer, so typed keys reach the form even when a button
-    ''' has focus. '+' and '-' act like IN and OUT but skip the button-state changes those click
-    ''' handlers make.
+    ''' has focus. '+' and '-' go through the IN and OUT click handlers, so a second press before
+    ''' the display resets cannot save the same punch again.
     ''' </summary>
     Private Sub FrmKeypad_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case e.KeyChar
             Case "0"c, "1"c, "2"c, "3"c, "4"c, "5"c, "6"c, "7"c, "8"c, "9"c
                 tpKey(e.KeyChar)
             Case "+"c
-                tpKey("IN")
+                BtnIN_Click(sender, e)
             Case "-"c
-                tpKey("OUT")
+                BtnOut_Click(sender, e)
         End Select
     End Sub 'FrmKeypad_KeyPress
 
@@ -127,8 +127,7 @@ Partial Public Class FrmKeypad
                     End If
 
                     ' Loaded once at startup. ProcessDirectUserID divides by this value with
-                    ' integer division, so it must be non-zero whenever an AutoLunch user works
-                    ' longer than it.
+                    ' integer division, and deducts no auto lunch while it is zero.
                     TPTimeBeforeAutoLunch = taSystem.GetTimeBeforeLunchValue()
 
                     My.Settings("NetworkConnectionString") = TPChangeDatabaseDataSource(My.Settings("NetworkConnectionString"), tpDataPath.Root & "\tpNetwork.mdb")
@@ -457,9 +456,9 @@ Partial Public Class FrmKeypad
 
                 HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Shift, Vals)
             Else ' No modifier
-                ' A bare number from GetHotKey selects a function key. The string is converted for
-                ' each Integer case, so "2" registers F2.
-                Select Case HK
+                ' A bare number from GetHotKey selects a function key: "2" registers F2, and the
+                ' empty text of no hot key registers none.
+                Select Case Val(HK)
                     Case 1
                         HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F1)
                     Case 2
@@ -492,9 +491,10 @@ Partial Public Class FrmKeypad
     End Sub
 
     ''' <summary>
-    ''' Maps the stored hotkey setting to text. 0-25 give "Alt A" to "Alt Z", 26 onward give "Shift"
-    ''' letters (27 gives "Shift B"), the next range gives "Ctrl" letters, and 78-89 give a bare
-    ''' number V - 76 (78 gives "2"). SetHotKey reads that bare number as a function key.
+    ''' Maps the stored hotkey setting, a position in the Options list, to text. 0-25 give "Alt A"
+    ''' to "Alt Z", 26-50 give "Shift" letters (27 gives "Shift B"), 51-76 give "Ctrl A" to
+    ''' "Ctrl Z", and 77-88 give a bare number V - 76 (77 gives "1"). SetHotKey reads that bare
+    ''' number as a function key.
     ''' </summary>
     Function GetHotKey(ByVal V As Integer) As String
         Dim HotKey As String = ""
@@ -503,13 +503,13 @@ Partial Public Class FrmKeypad
             Case 0 To 25
                 HotKey = "Alt "
                 HotKey &= Chr(V + 65)
-            Case 26 To 51
+            Case 26 To 50
                 HotKey = "Shift "
                 HotKey &= Chr((V - 26) + 65)
-            Case 51 To 77
+            Case 51 To 76
                 HotKey = "Ctrl "
                 HotKey &= Chr((V - 51) + 65)
-            Case 78 To 89
+            Case 77 To 88
                 HotKey = (V - 76)
         End Select
 
@@ -1207,6 +1207,8 @@ Partial Public Class FrmKeypad
             Dim resultString As String
             Try
                 Dim resultArray() As String = reader.ReadFields()
+                ' Closed before the same file is written below.
+                reader.Close()
 
                 resultArray(0) = Status
                 resultArray(4) = Now.ToString("yyyy-MM-dd HH:mm")
@@ -1238,6 +1240,7 @@ Partial Public Class FrmKeypad
                 File.WriteAllText(FileName, resultString)
 
             Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
+                reader.Close()
                 MsgBox("Error Reading or Writing file: " & FileName)
             End Try
         End If
@@ -1516,7 +1519,7 @@ Partial Public Class FrmKeypad
                                         ' TPTimeBeforeAutoLunch minutes once that threshold is
                                         ' exceeded. Example: 600 minutes with a threshold of 300
                                         ' and AutoLunchTime 30 deducts 2 × 30, leaving 540.
-                                        If r("AutoLunch") Then
+                                        If r("AutoLunch") AndAlso TPTimeBeforeAutoLunch > 0 Then
                                             If TotalMinutes > TPTimeBeforeAutoLunch Then
                                                 Dim fntAuto As Integer = TotalMinutes \ TPTimeBeforeAutoLunch
                                                 TotalMinutes -= fntAuto * r("AutoLunchTime")
@@ -1587,9 +1590,10 @@ Partial Public Class FrmKeypad
                         .Item("ptrCompany") = r("PtrCompany")
                         .Item("StationName") = "PC"
                         .Item("ptrLocation") = r("PtrLocation")
-                        ' When enabled, the PC-level location replaces the user's own location.
+                        ' When enabled, the PC-level location replaces the user's own location,
+                        ' if the location table holds it.
                         If tpPC.LocationEnable Then
-                            .Item("ptrLocation") = tpL.GetLocationIdx(tpPC.Location)
+                            .Item("ptrLocation") = If(tpL.GetLocationIdx(tpPC.Location), r("PtrLocation"))
                         End If
                         .Item("ptrAccessUser") = System.DBNull.Value
                         .Item("PtrJob1") = System.DBNull.Value
@@ -2470,10 +2474,10 @@ Partial Public Class FrmKeypad
                     Success = False
                     Return Success
 
+                Finally
+                    ' Close the text reader
+                    reader.Close()
                 End Try
-
-                ' Close the text reader
-                reader.Close()
 
             Catch ex As Exception
                 ' If file could not be read set result return to blank

@@ -529,12 +529,12 @@ Module tpPCMod
         tpTransTypes(13).LongDescription = ""
         tpTransTypes(13).ForUseInInsertTime = True
 
-        tpTransTypes(14).ShortDescription = "Comp Time (Manual)"
+        tpTransTypes(14).ShortDescription = "Comp Time (Auto)"
         tpTransTypes(14).LongDescription = ""
-        tpTransTypes(14).ForUseInInsertTime = True
 
-        tpTransTypes(15).ShortDescription = "Comp Time (Auto)"
+        tpTransTypes(15).ShortDescription = "Comp Time (Manual)"
         tpTransTypes(15).LongDescription = ""
+        tpTransTypes(15).ForUseInInsertTime = True
 
         tpTransTypes(16).ShortDescription = "Unexcused (Manual)"
         tpTransTypes(16).LongDescription = ""
@@ -634,10 +634,10 @@ Module tpPCMod
         tpTransTypes(46).ShortDescription = "Holiday (Mod)"
         tpTransTypes(46).LongDescription = " (Mod)"
 
-        tpTransTypes(47).ShortDescription = "Comp Time (Manual) (Mod)"
+        tpTransTypes(47).ShortDescription = "Comp Time (Auto) (Mod)"
         tpTransTypes(47).LongDescription = " (Mod)"
 
-        tpTransTypes(48).ShortDescription = "Comp Time (Auto) (Mod)"
+        tpTransTypes(48).ShortDescription = "Comp Time (Manual) (Mod)"
         tpTransTypes(48).LongDescription = " (Mod)"
 
         tpTransTypes(49).ShortDescription = "Unexcused (Manual) (Mod)"
@@ -729,6 +729,7 @@ Module tpPCMod
             cn.Close()
             cn.Dispose()
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
 
         Try
@@ -740,6 +741,7 @@ Module tpPCMod
             cn.Close()
             cn.Dispose()
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
 
 
@@ -802,8 +804,9 @@ Module tpPCMod
                                 tpiButtonArray(i).iButton = currentRow(3).Trim()
                             End If
                         Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
+                        Finally
+                            MyReader.Close()
                         End Try
-                        MyReader.Close()
                     Catch
 
                     End Try
@@ -1264,6 +1267,7 @@ Module tpPCMod
                 cn.Dispose()
                 tpSys.SetDBVersion("4.1")
             Catch ex As Exception
+                If cn IsNot Nothing Then cn.Dispose()
                 tpSys.SetDBVersion("4.1")
             End Try
         End If
@@ -1280,6 +1284,7 @@ Module tpPCMod
                 cn.Dispose()
                 tpSys.SetDBVersion("4.2")
             Catch ex As Exception
+                If cn IsNot Nothing Then cn.Dispose()
                 tpSys.SetDBVersion("4.2")
             End Try
         End If
@@ -1295,6 +1300,7 @@ Module tpPCMod
                 cn.Dispose()
                 tpSys.SetDBVersion("4.3")
             Catch ex As Exception
+                If cn IsNot Nothing Then cn.Dispose()
                 tpSys.SetDBVersion("4.3")
             End Try
         End If
@@ -1312,6 +1318,7 @@ Module tpPCMod
                 cn.Dispose()
                 tpSys.SetDBVersion("4.4")
             Catch ex As Exception
+                If cn IsNot Nothing Then cn.Dispose()
                 tpSys.SetDBVersion("4.4")
             End Try
         End If
@@ -1373,6 +1380,7 @@ Module tpPCMod
                 cn.Dispose()
                 tpSys.SetDBVersion("4.5")
             Catch ex As Exception
+                If cn IsNot Nothing Then cn.Dispose()
                 tpSys.SetDBVersion("4.5")
             End Try
         End If

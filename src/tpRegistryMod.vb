@@ -124,10 +124,11 @@ Module tpRegistryMod
             If arr(i) <> "" Then
                 pPath = pPath & arr(i)
                 If pPath <> "Software" Then
+                    reg.Close()
                     reg = Registry.CurrentUser.OpenSubKey(pPath, True)
                     If reg Is Nothing Then
                         reg = Registry.CurrentUser.OpenSubKey(ppPath, True)
-                        reg.CreateSubKey(arr(i))
+                        reg.CreateSubKey(arr(i)).Close()
                         cloudDefault = False
                     End If
                 End If
@@ -187,10 +188,11 @@ Module tpRegistryMod
                 If arr(i) <> "" Then
                     pPath = pPath & arr(i)
                     If pPath <> "Software" Then
+                        rkey.Close()
                         rkey = Registry.CurrentUser.OpenSubKey(pPath, True)
                         If rkey Is Nothing Then
                             rkey = Registry.CurrentUser.OpenSubKey(ppPath, True)
-                            rkey.CreateSubKey(arr(i))
+                            rkey.CreateSubKey(arr(i)).Close()
                         End If
                     End If
                     ppPath = pPath
@@ -399,7 +401,7 @@ Module tpRegistryMod
             Return True
         End If
 
-        strRegKey.DeleteValue("Remote")
+        strRegKey.DeleteValue("Remote", False)
         strRegKey.Close()
 
         Return True
@@ -458,6 +460,7 @@ Module tpRegistryMod
             tpDataPath.Drive = ""
             tpDataPath.Root = ""
             tpDataPath.UNC = ""
+            strRegKey.Close()
             Return True
         End If
 

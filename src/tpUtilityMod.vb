@@ -256,7 +256,7 @@ Module tpUtilityMod
                     Else
                         Dim Minutes As Integer = DateDiff(DateInterval.Minute, CDate(Rows(OpenIn)("CalcAsTransDate")), t)
                         Dim Lunch As Integer = 0
-                        If AutoLunch And Minutes > TPTimeBeforeAutoLunch Then
+                        If AutoLunch And TPTimeBeforeAutoLunch > 0 And Minutes > TPTimeBeforeAutoLunch Then
                             Lunch = (Minutes \ TPTimeBeforeAutoLunch) * AutoLunchTime
                         End If
                         Totals(i)("TransTotal") = Minutes - Lunch

@@ -27,11 +27,11 @@ Public Class DatabaseJobTests
     ''' unless snap is off, to the shift, which starts at ShiftStart (window 60 minutes), ends three hours later and
     ''' whose week starts today at midnight; the company rounds to 15 minutes in the employee's
     ''' favour. This PC's row shows hours, enables View when view is set and asks for the password
-    ''' when one is given.
+    ''' when one is given. Then setup, if given, runs on the filled folder.
     ''' </summary>
     Private Function Start(Optional ByVal job1 As Boolean = False, Optional ByVal userDefined1 As Boolean = False, _
                            Optional ByVal view As Boolean = False, Optional ByVal password As String = "", _
-                           Optional ByVal snap As Boolean = True) As FrmKeypad
+                           Optional ByVal snap As Boolean = True, Optional ByVal setup As Action = Nothing) As FrmKeypad
         TestDatabase.InsertEvaluationSystem(Data, job1, userDefined1)
         TestDatabase.Insert(Data, "tblCompany", "idxCompany, NameCompany, RoundingType, RoundingMinutes", 1, "Acme", 2, 15)
         TestDatabase.Insert(Data, "tblShift", "idxShift, NameShift, StartTime, EndTime, SnapToMinutes, WeekDefinition, TimePeriod", _
@@ -52,6 +52,7 @@ Public Class DatabaseJobTests
         TestDatabase.Insert(Folder & TestDatabase.NetworkFile, "tbl2700", "ComputerName, ProductNumber, SerialNumber, DateNumber, VersionNumber, ClientNumber, RegisterDate, " & _
                             "EnableIDEntry, EnableKeypad, EnableHoursDisplay, EnableViewTransactions, EnablePassword, Password", _
                             Environment.MachineName, "Eval", "00000", "A0000", "T000", "0A00A0", Now, True, True, True, view, password <> "", password)
+        If setup IsNot Nothing Then setup()
         Return Keypad.Start(Folder)
     End Function
 
@@ -68,10 +69,16 @@ Public Class DatabaseJobTests
     ''' Saves a punch of Ann Lee (0042) as the keypad saves one, its totals all total and the other
     ''' amounts 0.
     ''' </summary>
-    Private Sub Punch(ByVal idx As Double, ByVal status As Integer, ByVal at As Date, ByVal total As Integer, ByVal onTime As Integer)
+    Private Sub Punch(ByVal idx As Double, ByVal status As Integer, ByVal at As Date, ByVal total As Integer, ByVal onTime As Integer, _
+                      Optional ByVal type As TPTransTypeValue = TPTransTypeValue.PC)
         TestDatabase.Insert(Data, "tblTransactions", "idxTransaction, ptrProfile, ptrCompany, ptrDepartment, ptrLocation, ptrShift, Status, TransType, TransDate, CalcAsTransDate, " & _
                             "TransTotal, DailyTotal, WeekTotal, RunningTotal, AutoLunchValue, OnTimeStatus, TimeAmount, RegularTime, RegularTotal, OT1, OT1Total", _
-                            idx, 1042, 1, 1, 1, 1, status, TPTransTypeValue.PC, at, at, total, total, total, total, 0, onTime, 0, 0, 0, 0, 0)
+                            idx, 1042, 1, 1, 1, 1, status, type, at, at, total, total, total, total, 0, onTime, 0, 0, 0, 0, 0)
+    End Sub
+
+    ''' <summary>Types c on the keyboard into the keypad window.</summary>
+    Private Sub KeyPress(ByVal k As FrmKeypad, ByVal c As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(k, {New KeyPressEventArgs(c)})
     End Sub
 
     ''' <summary>One tick of the keypad's badge timer, its own handler.</summary>
@@ -120,6 +127,34 @@ Public Class DatabaseJobTests
         Dim p As DataRow = Punches().Single()
         Assert.False(CBool(p("Snapped")))
         Assert.Equal(TPRound(CDate(p("TransDate")), 1, 2, 15), CDate(p("CalcAsTransDate")))
+    End Sub
+
+    <Fact>
+    Public Sub PlusPressedTwiceOnTheKeyboardSavesOnePunchAndMinusThenNone()
+        Dim k As FrmKeypad = Start()
+
+        Keypad.Type(k, "0042")
+        KeyPress(k, "+"c)
+        KeyPress(k, "+"c)
+        KeyPress(k, "-"c)
+
+        Assert.Equal({1}, Punches().Select(Function(r) CInt(r("Status"))))
+    End Sub
+
+    <Fact>
+    Public Sub AnAutoLunchUserIsShownAndPunchedOutWithNoLunchTakenWhileTheThresholdIsZero()
+        Dim k As FrmKeypad = Start(setup:=Sub() TestDatabase.Scalar(Data, "UPDATE tblSystem SET TimeBeforeLunch = ?", 0))
+        TestDatabase.Scalar(Data, "UPDATE tblProfile SET AutoLunch = ?, AutoLunchTime = ?", True, 30)
+        Dim inAt As Date = ShiftStart.AddHours(-2)
+        Punch(1, 1, inAt, TP_TotalValues.Dash, 0)
+
+        Keypad.Type(k, "0042")
+        Assert.StartsWith("Ann Lee | Hours:", Keypad.Display(k))
+        Keypad.Type(k, "-")
+
+        Dim out As DataRow = Punches()(1)
+        Assert.Equal(0, CInt(out("AutoLunchValue")))
+        Assert.Equal(CInt((CDate(out("CalcAsTransDate")) - inAt).TotalMinutes), CInt(out("TransTotal")))
     End Sub
 
     <Theory>
@@ -193,7 +228,7 @@ Public Class DatabaseJobTests
     Public Sub ViewShowsTheLookedUpUsersPunchesWithTotalsAndNamesWhenEnabled(ByVal view As Boolean, ByVal how As String)
         Dim k As FrmKeypad = Start(view:=view)
         Punch(1, 1, Today.AddHours(-15), TP_TotalValues.Dash, 5)
-        Punch(2, 0, Today.AddHours(-7.5), 450, 0)
+        Punch(2, 0, Today.AddHours(-7.5), 450, 0, TPTransTypeValue.CompTimeAuto)
         Keypad.Type(k, "0042")
         Dim shown As New List(Of String)
 
@@ -202,7 +237,7 @@ Public Class DatabaseJobTests
                              If d IsNot Nothing Then
                                  shown.Add(d.lblName.Text)
                                  For Each r As DataGridViewRow In d.DGVTrans.Rows
-                                     shown.Add(String.Join(" ", From c As String In {"ColTransTotal", "ColWeekTotal", "ColOnTime", "ColCompanyName", "ColShiftName"} Select CStr(r.Cells(c).FormattedValue)))
+                                     shown.Add(String.Join(" ", From c As String In {"ColTransType", "ColTransTotal", "ColWeekTotal", "ColOnTime", "ColCompanyName", "ColShiftName"} Select CStr(r.Cells(c).FormattedValue)))
                                  Next
                              End If
                              f.Close()
@@ -215,12 +250,13 @@ Public Class DatabaseJobTests
                              End If
                          End Sub)
 
-        Assert.Equal(If(view, {"Ann Lee (long)", "- - Late 5 Acme Day", "7.50 7.50   Acme Day"}, New String() {}), shown)
+        Assert.Equal(If(view, {"Ann Lee (long)", "PC - - Late 5 Acme Day", "Comp Time (Auto) 7.50 7.50   Acme Day"}, New String() {}), shown)
     End Sub
 
     <Fact>
     Public Sub OptionsBehindThePasswordSaveIntoTpPCThisPCsRowAndItsUserAccess()
         Dim k As FrmKeypad = Start(password:="1234")
+        Dim loaded As New List(Of String)
 
         Keypad.Answering(Sub(f)
                              If TypeOf f Is DiaPassword Then
@@ -228,6 +264,7 @@ Public Class DatabaseJobTests
                                  CType(f, DiaPassword).btnOk.PerformClick()
                              Else
                                  Dim o As DiaOptions = CType(f, DiaOptions)
+                                 loaded.AddRange(From r As DataGridViewRow In o.dgvUsers.Rows Where CBool(r.Cells("colEnabled").Value) Select CStr(r.Cells("colUserID").Value))
                                  o.chkViewTransactions.Checked = True
                                  o.cboxDisplayKeypad.Checked = False
                                  o.txtClockName.Text = "Front"
@@ -238,6 +275,8 @@ Public Class DatabaseJobTests
                              End If
                          End Sub, Sub() k.cmsOptions.PerformClick())
 
+        ' Select All is off, so the active users this PC lets in are ticked as loaded.
+        Assert.Equal({"0042", "0044"}, loaded.OrderBy(Function(u) u))
         Assert.Equal({True, False}, {tpPC.EnableViewTrans, tpPC.EnableKeypad})
         Assert.Equal("Front", tpPC.ClockName)
         Dim network As String = Folder & TestDatabase.NetworkFile
@@ -270,6 +309,53 @@ Public Class DatabaseJobTests
         Assert.Equal(2, shown.Count)
         Assert.Equal("DiaPassword", shown(0))
         Assert.DoesNotContain("DiaOptions", shown)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsWithTheLocationOnAndNoneStoredKeepTheStationNameAndMinimizeWithNoHotKeySaves()
+        Dim network As String = Folder & TestDatabase.NetworkFile
+        Dim k As FrmKeypad = Start(setup:=Sub() TestDatabase.Scalar(network, "UPDATE tbl2700 SET EnableLocation = ?, Location = ?, ClockName = ?", True, "", "Front"))
+        Dim messages As Integer = 0
+
+        Keypad.Answering(Sub(f)
+                             Dim o As DiaOptions = TryCast(f, DiaOptions)
+                             If o Is Nothing Then
+                                 messages += 1
+                                 Keypad.Press(f, "OK")
+                                 Return
+                             End If
+                             o.cboxMinimize.Checked = True
+                             o.cmbBoxHotKey.SelectedIndex = -1
+                             o.OK_Button.PerformClick()
+                         End Sub, Sub() k.cmsOptions.PerformClick())
+
+        Assert.Equal(0, messages)
+        Assert.Equal("Front", TestDatabase.Scalar(network, "SELECT ClockName FROM tbl2700 WHERE ComputerName = ? AND EnableMinimize AND EnableLocation", Environment.MachineName))
+        ' The station's location is none, so a punch keeps the user's own.
+        Keypad.Type(k, "0042+")
+        Assert.Equal(1.0, TestDatabase.Scalar(Data, "SELECT ptrLocation FROM tblTransactions"))
+    End Sub
+
+    <Fact>
+    Public Sub OptionsShowWhatTheyCouldNotLoad()
+        Dim k As FrmKeypad = Start(setup:=Sub() TestDatabase.Scalar(Folder & TestDatabase.NetworkFile, "UPDATE tbl2700 SET HotKey = ?", 95))
+        TestDatabase.Insert(Data, "tblProfile", "idxProfile, UserID, NameDisplay, Active, IDEnable, PtrShift, PtrCompany, PtrDepartment, PtrLocation", 1400, 40000, "Ed Big", True, True, 1, 1, 1, 1)
+        Dim messages As Integer = 0
+
+        ' The messages come while the dialog loads, when it cannot close yet; Cancel is pressed
+        ' until it does.
+        Keypad.Answering(Sub(f)
+                             If TypeOf f Is DiaOptions Then
+                                 Dim t As New Timer() With {.Interval = 200}
+                                 AddHandler t.Tick, Sub() If f.Visible Then CType(f, DiaOptions).Cancel_Button.PerformClick() Else t.Dispose()
+                                 t.Start()
+                             Else
+                                 messages += 1
+                                 Keypad.Press(f, "OK")
+                             End If
+                         End Sub, Sub() k.cmsOptions.PerformClick())
+
+        Assert.Equal(2, messages)
     End Sub
 
     <Fact>

@@ -36,13 +36,24 @@ Public Module Keypad
     ''' <summary>
     ''' Runs body while each modal window that opens (a dialog of the program or a message box) is
     ''' handed to answer, once, from its own message queue so that the window it opens is answered too.
+    ''' A window whose answer fails is closed, and the failure is thrown once body is done.
     ''' </summary>
     Public Sub Answering(ByVal answer As Action(Of Form), ByVal body As Action)
         Dim seen As New HashSet(Of Form)
+        Dim failure As Exception = Nothing
         Dim timer As New Timer() With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                       If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then f.BeginInvoke(answer, f)
+                                       If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
+                                           f.BeginInvoke(New Action(Sub()
+                                                                        Try
+                                                                            answer(f)
+                                                                        Catch ex As Exception
+                                                                            failure = If(failure, ex)
+                                                                            f.Close()
+                                                                        End Try
+                                                                    End Sub))
+                                       End If
                                    Next
                                End Sub
         timer.Start()
@@ -51,6 +62,7 @@ Public Module Keypad
         Finally
             timer.Dispose()
         End Try
+        If failure IsNot Nothing Then Throw New Exception("A window's answer failed", failure)
     End Sub
 
     ''' <summary>Takes the evaluation the licence dialog offers, and OK on any message box.</summary>
