@@ -4,9 +4,9 @@ Public NotInheritable Class DiaAbout
         Dim ApplicationTitle As String
         Dim company As String
         Dim assemblyInfo As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-        Dim FullName As System.Reflection.AssemblyName = assemblyInfo.GetName()
+        Dim assemblyName As System.Reflection.AssemblyName = assemblyInfo.GetName()
 
-        ApplicationTitle = FullName.Name
+        ApplicationTitle = assemblyName.Name
         ' Later checks overwrite earlier ones, so Ent wins over Pro, Australian, Retail and
         ' Remote. If none is set, the designer text "Professional Edition" stays.
         If (tpDataPath.Cloud) Then
@@ -25,7 +25,7 @@ Public NotInheritable Class DiaAbout
             lblEdition.Text = "Enterprise Edition"
         End If
         ' Revision is left out, so 5.2.1043.0 shows "Version: 5.2     Build:1043".
-        lblVersion.Text = "Version: " & CType(FullName.Version.Major, String) & "." & CType(FullName.Version.Minor, String) & "     Build:" & FullName.Version.Build
+        lblVersion.Text = "Version: " & CType(assemblyName.Version.Major, String) & "." & CType(assemblyName.Version.Minor, String) & "     Build:" & assemblyName.Version.Build
         lblDataPathValue.Text = System.IO.Path.GetDirectoryName(tpDataPath.Database)
         lblAppPathValue.Text = System.IO.Path.GetDirectoryName(assemblyInfo.Location)
         lblComputerName.Text = System.Windows.Forms.SystemInformation.ComputerName

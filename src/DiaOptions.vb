@@ -172,15 +172,15 @@ Public Class DiaOptions
                 dacSys.SetSelectAll(chkSelectAll.Checked)
                 tpPCMod.tpSelectAll = chkSelectAll.Checked
                 Dim i As Integer
-                Dim iUSerID As Integer
+                Dim iUserID As Integer
                 For i = 0 To dgvUsers.Rows.Count - 1
                     ' Only ticked users are inserted. Any exception ends the loop with a message,
                     ' and users after that point are not written.
                     If CBool(dgvUsers.Rows(i).Cells("colEnabled").Value) = True Then
                         ' colUserID holds padded text such as "0042", and CInt turns it back into
                         ' 42. CShort accepts no value above 32767.
-                        iUSerID = CInt(dgvUsers.Rows(i).Cells("colUserID").Value)
-                        dacUserAccess.InsertPCUser(CShort(iUSerID))
+                        iUserID = CInt(dgvUsers.Rows(i).Cells("colUserID").Value)
+                        dacUserAccess.InsertPCUser(CShort(iUserID))
                     End If
                 Next
             Catch ex As Exception
@@ -329,8 +329,8 @@ Public Class DiaOptions
     End Function
 
     Public Function tpFillLocationsFromDatabase() As Boolean
-        Dim tblLocations As New DalnoLix.TPDataSetTableAdapters.tblLocationTableAdapter
-        Dim dt As DataTable = tblLocations.GetData()
+        Dim taLocation As New DalnoLix.TPDataSetTableAdapters.tblLocationTableAdapter
+        Dim dt As DataTable = taLocation.GetData()
         Dim Cntr As Integer
         tpFillLocationsFromDatabase = False
         ' An empty location table returns False.

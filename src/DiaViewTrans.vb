@@ -48,52 +48,52 @@ Public Class DiaViewTrans
     Private Sub DGVTrans_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVTrans.CellFormatting
 
         'Color the status column
-        Dim snapColName As String = CType(sender, DataGridView).Columns(e.ColumnIndex).Name
-        If snapColName = "ColStatus" Then
+        Dim columnName As String = CType(sender, DataGridView).Columns(e.ColumnIndex).Name
+        If columnName = "ColStatus" Then
             ' The raw status code is read from the grid because e.Value is about to be overwritten
             ' with a symbol.
-            Dim parent As Object = Me.DGVTrans.Item("ColStatus", e.RowIndex).Value
-            If (parent = tpPCMod.TPStatus.ClockOut) Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColStatus", e.RowIndex).Value
+            If (cellValue = tpPCMod.TPStatus.ClockOut) Then
                 e.Value = ""
                 e.CellStyle.ForeColor = Color.DarkRed
                 ' Each status sets its own font and colour, so a glyph is never drawn in a font
                 ' meant for another status.
                 e.CellStyle.Font = New Font("Webdings", 8)
-            ElseIf (parent = tpPCMod.TPStatus.ClockIn) Then
+            ElseIf (cellValue = tpPCMod.TPStatus.ClockIn) Then
                 e.Value = "u"
                 e.CellStyle.ForeColor = Color.DarkRed
                 e.CellStyle.Font = New Font("Wingdings 3", 8)
 
-            ElseIf parent = tpPCMod.TPStatus.PlusTime Then
+            ElseIf cellValue = tpPCMod.TPStatus.PlusTime Then
                 e.Value = "+"
                 e.CellStyle.ForeColor = Color.Black
                 e.CellStyle.Font = New Font("Rockwell Extra Bold", 11)
-            ElseIf parent = tpPCMod.TPStatus.MinusTime Then
+            ElseIf cellValue = tpPCMod.TPStatus.MinusTime Then
                 e.Value = "-"
                 e.CellStyle.ForeColor = Color.Black
                 e.CellStyle.Font = New Font("Rockwell Extra Bold", 13)
-            ElseIf parent = tpPCMod.TPStatus.PlusPay Then
+            ElseIf cellValue = tpPCMod.TPStatus.PlusPay Then
                 e.Value = "$"
                 e.CellStyle.ForeColor = Color.Black
                 e.CellStyle.Font = New Font("Rockwell Extra Bold", 8)
-            ElseIf parent = tpPCMod.TPStatus.MinusPay Then
+            ElseIf cellValue = tpPCMod.TPStatus.MinusPay Then
                 e.Value = "$"
                 e.CellStyle.ForeColor = Color.Red
                 e.CellStyle.Font = New Font("Rockwell Extra Bold", 8)
-            ElseIf parent = tpPCMod.TPStatus.OffSite Then
-            ElseIf parent = tpPCMod.TPStatus.OnSite Then
+            ElseIf cellValue = tpPCMod.TPStatus.OffSite Then
+            ElseIf cellValue = tpPCMod.TPStatus.OnSite Then
             Else
                 ' Codes not handled above show as Unknown. OffSite and OnSite fall through with
                 ' their raw value and default style.
                 e.Value = "Unknown"
             End If
-        ElseIf snapColName = "ColAutoLunchValue" Then
-            Dim parent As Object = Me.DGVTrans.Item("ColAutoLunchValue", e.RowIndex).Value
-            If (parent = tpPCMod.TP_TotalValues.RedX) Then
+        ElseIf columnName = "ColAutoLunchValue" Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColAutoLunchValue", e.RowIndex).Value
+            If (cellValue = tpPCMod.TP_TotalValues.RedX) Then
                 e.Value = "X"
-            ElseIf (parent = tpPCMod.TP_TotalValues.Dash) Then
+            ElseIf (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = " "
-            ElseIf (parent = 0) Then
+            ElseIf (cellValue = 0) Then
                 e.Value = " "
             Else
                 Dim lunch As Integer = DGVTrans.Item("ColAutoLunchValue", e.RowIndex).Value
@@ -103,35 +103,35 @@ Public Class DiaViewTrans
                     e.Value = FormatNumber(lunch \ 60 + (lunch Mod 60) / 60, 2)
                 End If
             End If
-        ElseIf snapColName = "ColTimeAmount" Then
-            Dim parent As Integer = Me.DGVTrans.Item("ColTimeAmount", e.RowIndex).Value
-            If (parent = 0) Then
+        ElseIf columnName = "ColTimeAmount" Then
+            Dim cellValue As Integer = Me.DGVTrans.Item("ColTimeAmount", e.RowIndex).Value
+            If (cellValue = 0) Then
                 e.Value = " "
             Else
                 ' Minutes become decimal hours; for example, 90 gives 1 + 30/60 = 1.50. Zero is
                 ' left blank.
-                e.Value = FormatNumber(parent \ 60 + (parent Mod 60) / 60, 2)
+                e.Value = FormatNumber(cellValue \ 60 + (cellValue Mod 60) / 60, 2)
             End If
-        ElseIf snapColName = "ColOnTime" Then
-            Dim parent As Integer = Me.DGVTrans.Item("ColOnTime", e.RowIndex).Value
+        ElseIf columnName = "ColOnTime" Then
+            Dim cellValue As Integer = Me.DGVTrans.Item("ColOnTime", e.RowIndex).Value
             ' Both -1000000 and 0 show blank; any other value is passed to TPOnTime.
-            If (parent = -1000000) Then
+            If (cellValue = -1000000) Then
                 e.Value = " "
-            ElseIf (parent = 0) Then
+            ElseIf (cellValue = 0) Then
                 e.Value = " "
             Else
-                e.Value = TPOnTime(parent)
+                e.Value = TPOnTime(cellValue)
             End If
 
-        ElseIf snapColName = "ColTransTotal" Then
-            Dim parent As Object = Me.DGVTrans.Item("ColTransTotal", e.RowIndex).Value
+        ElseIf columnName = "ColTransTotal" Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColTransTotal", e.RowIndex).Value
             ' The RedX and Dash markers are tested before the division, so they are never shown as
             ' hour figures.
-            If (parent = tpPCMod.TP_TotalValues.RedX) Then
+            If (cellValue = tpPCMod.TP_TotalValues.RedX) Then
                 e.Value = "X"
                 ' Every branch sets BackColor, so only RedX rows are highlighted.
                 e.CellStyle.BackColor = Color.IndianRed
-            ElseIf (parent = tpPCMod.TP_TotalValues.Dash) Then
+            ElseIf (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = "-"
                 e.CellStyle.BackColor = Color.White
             Else
@@ -139,96 +139,96 @@ Public Class DiaViewTrans
                 e.Value = Format(Me.DGVTrans.Item("ColTransTotal", e.RowIndex).Value / 60, "0.00")
                 e.CellStyle.BackColor = Color.White
             End If
-        ElseIf snapColName = "ColDailyTotal" Then
-            Dim parent As Object = Me.DGVTrans.Item("ColDailyTotal", e.RowIndex).Value
-            If (parent = tpPCMod.TP_TotalValues.RedX) Then
+        ElseIf columnName = "ColDailyTotal" Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColDailyTotal", e.RowIndex).Value
+            If (cellValue = tpPCMod.TP_TotalValues.RedX) Then
                 e.Value = "X"
-            ElseIf (parent = tpPCMod.TP_TotalValues.Dash) Then
+            ElseIf (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = "-"
             Else
                 e.Value = Format(Me.DGVTrans.Item("ColDailyTotal", e.RowIndex).Value / 60, "0.00")
             End If
-        ElseIf snapColName = "ColWeekTotal" Then
-            Dim parent As Object = Me.DGVTrans.Item("ColWeekTotal", e.RowIndex).Value
-            If (parent = tpPCMod.TP_TotalValues.RedX) Then
+        ElseIf columnName = "ColWeekTotal" Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColWeekTotal", e.RowIndex).Value
+            If (cellValue = tpPCMod.TP_TotalValues.RedX) Then
                 e.Value = "X"
-            ElseIf (parent = tpPCMod.TP_TotalValues.Dash) Then
+            ElseIf (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = "-"
             Else
                 e.Value = Format(Me.DGVTrans.Item("ColWeekTotal", e.RowIndex).Value / 60, "0.00")
             End If
 
-        ElseIf snapColName = "ColRunningTotal" Then
-            Dim parent As Object = Me.DGVTrans.Item("ColRunningTotal", e.RowIndex).Value
-            If (parent = tpPCMod.TP_TotalValues.RedX) Then
+        ElseIf columnName = "ColRunningTotal" Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColRunningTotal", e.RowIndex).Value
+            If (cellValue = tpPCMod.TP_TotalValues.RedX) Then
                 e.Value = "X"
-            ElseIf (parent = tpPCMod.TP_TotalValues.Dash) Then
+            ElseIf (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = "-"
             Else
                 e.Value = Format(Me.DGVTrans.Item("ColRunningTotal", e.RowIndex).Value / 60, "0.00")
             End If
-        ElseIf snapColName = "ColTransType" Then
+        ElseIf columnName = "ColTransType" Then
             Dim tintTransType As Integer = Me.DGVTrans.Item("ColTransType", e.RowIndex).Value
             ' The stored code is used as an index into tpTransTypes, so it must be a valid index
             ' there.
             e.Value = tpPCMod.tpTransTypes(tintTransType).ShortDescription
-        ElseIf snapColName = "ColAutoLunchValue" Then
+        ElseIf columnName = "ColAutoLunchValue" Then
             If (Me.DGVTrans.Item("ColAutoLunchValue", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColAutoLunchValue", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = " "
             End If
-        ElseIf snapColName = "ColOT1" Then
+        ElseIf columnName = "ColOT1" Then
             ' A zero overtime value shows as a dash rather than 0.00.
             If (Me.DGVTrans.Item("ColOT1", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColOT1", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColOT2" Then
+        ElseIf columnName = "ColOT2" Then
             If (Me.DGVTrans.Item("ColOT2", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColOT2", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColOT3" Then
+        ElseIf columnName = "ColOT3" Then
             If (Me.DGVTrans.Item("ColOT3", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColOT3", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColRegularTotal" Then
+        ElseIf columnName = "ColRegularTotal" Then
             If (Me.DGVTrans.Item("ColRegularTotal", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColRegularTotal", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColOT1Total" Then
+        ElseIf columnName = "ColOT1Total" Then
             If (Me.DGVTrans.Item("ColOT1Total", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColOT1Total", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColOT2Total" Then
+        ElseIf columnName = "ColOT2Total" Then
             If (Me.DGVTrans.Item("ColOT2Total", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColOT2Total", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColOT3Total" Then
+        ElseIf columnName = "ColOT3Total" Then
             If (Me.DGVTrans.Item("ColOT3Total", e.RowIndex).Value <> 0) Then
                 e.Value = Format(Me.DGVTrans.Item("ColOT3Total", e.RowIndex).Value / 60, "0.00")
             Else
                 e.Value = "-"
             End If
-        ElseIf snapColName = "ColRegularTime" Then
-            Dim parent As Object = Me.DGVTrans.Item("ColRegularTime", e.RowIndex).Value
+        ElseIf columnName = "ColRegularTime" Then
+            Dim cellValue As Object = Me.DGVTrans.Item("ColRegularTime", e.RowIndex).Value
             ' Here RedX is marked with a red foreground rather than a red background as in the
             ' Trans column. The other branches reset the colour to black.
-            If (parent = tpPCMod.TP_TotalValues.RedX) Then
+            If (cellValue = tpPCMod.TP_TotalValues.RedX) Then
                 e.Value = "X"
                 e.CellStyle.ForeColor = Color.Red
-            ElseIf (parent = tpPCMod.TP_TotalValues.Dash) Then
+            ElseIf (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = "-"
                 e.CellStyle.ForeColor = Color.Black
             Else

@@ -56,7 +56,7 @@ Partial Public Class FrmKeypad
         End Select
     End Sub 'FrmKeypad_KeyPress
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FrmKeypad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Paths and registry settings must be loaded first, because PerformStartupTasks reads
         ' tpDataPath to choose between database and cloud mode.
@@ -72,7 +72,7 @@ Partial Public Class FrmKeypad
         ' silent updater.
         tmrUpdates.Enabled = True
 
-    End Sub 'Form1_Load
+    End Sub 'FrmKeypad_Load
 
 
     ''' <summary>
@@ -328,10 +328,10 @@ Partial Public Class FrmKeypad
     ''' shows the dialog, where Cancel returns False.
     ''' </summary>
     Function tpGetNetworkDatabasePath() As Boolean
-        Dim UP1 As New dstpNetworkTableAdapters.tblSysTableAdapter
+        Dim taNetworkSys As New dstpNetworkTableAdapters.tblSysTableAdapter
 
         My.Settings("tpNetworkConnectionString") = TPChangeDatabaseDataSource(My.Settings("tpNetworkConnectionString"), tpSysInfo.RemoteDBPath)
-        UP1.Connection.ConnectionString = My.Settings("tpNetworkConnectionString")
+        taNetworkSys.Connection.ConnectionString = My.Settings("tpNetworkConnectionString")
 
         If tpSysInfo.RemoteDBPath = "" Then
             ' Configure database settings model dialog box & wait for user to respond
@@ -360,7 +360,7 @@ Partial Public Class FrmKeypad
         My.Settings("tpNetworkConnectionString") = TPChangeDatabaseDataSource(My.Settings("tpNetworkConnectionString"), tpSysInfo.RemoteDBPath)
         My.Settings.Save()
 
-        UP1.Connection.ConnectionString = My.Settings("tpNetworkConnectionString")
+        taNetworkSys.Connection.ConnectionString = My.Settings("tpNetworkConnectionString")
 
         tpDataPath.Root = System.IO.Path.GetDirectoryName(tpSysInfo.RemoteDBPath)
 
@@ -429,7 +429,7 @@ Partial Public Class FrmKeypad
             tmrMinimize.Enabled = True
             tmrMinimize.Interval = 10000
             Dim HK As String = GetHotKey(tpPC.HotKey)
-            Dim Vals As Integer
+            Dim virtualKey As Integer
 
             '////////////////////////////////////////////////////////////////
             'Re-register specified application hotkey
@@ -439,22 +439,22 @@ Partial Public Class FrmKeypad
                 ' of an uppercase letter equals its Windows virtual-key code, so "Alt C" registers
                 ' Alt with key 67.
                 HK = HK.Substring(4)
-                Vals = Asc(HK)
+                virtualKey = Asc(HK)
                 ' Id 100 must match the WParam test in WndProc and the UnregisterHotKey call in
                 ' FrmKeypad_FormClosing.
-                HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Alt, Vals)
+                HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Alt, virtualKey)
             ElseIf HK.Contains("Ctrl") Then
                 ' "Ctrl " is five characters long.
                 HK = HK.Substring(5)
-                Vals = Asc(HK)
+                virtualKey = Asc(HK)
 
-                HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Control, Vals)
+                HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Control, virtualKey)
             ElseIf HK.Contains("Shift") Then
                 ' "Shift " is six characters long.
                 HK = HK.Substring(6)
-                Vals = Asc(HK)
+                virtualKey = Asc(HK)
 
-                HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Shift, Vals)
+                HotKeyMod.RegisterHotKey(Me.Handle, 100, HotKeyMod.KeyModifiers.Shift, virtualKey)
             Else ' No modifier
                 ' A bare number from GetHotKey selects a function key: "2" registers F2, and the
                 ' empty text of no hot key registers none.
@@ -1084,13 +1084,13 @@ Partial Public Class FrmKeypad
         tpInsertTrans(rowTrans, "OUT")
 
         Dim dsiTS As DateTime
-        Dim dsiTC As Double
+        Dim idxCompany As Double
 
         Dim dt As DataTable
         Dim r As DataRow
 
-        Dim iTC As Integer
-        Dim iTS As Integer
+        Dim roundingType As Integer
+        Dim roundingMinutes As Integer
 
 
         Dim idxShift As Double = rowTrans("PtrShift")
@@ -1100,21 +1100,21 @@ Partial Public Class FrmKeypad
         dt = Me.TPDataSet.tblShift
         r = dt.Rows(0)
 
-        dsiTC = rowTrans("PtrCompany")
+        idxCompany = rowTrans("PtrCompany")
 
         rowTrans("Snapped") = False
         ' Without snapping, CalcAsTransDate keeps the Now set by tpInsertTrans. Rounding below
         ' applies either way, on top of any snap.
         If Me.taProfile.GetSnapToEnable(idxProfile) Then
-            rowTrans("CalcAsTransDate") = TPResolveSnapTo2(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
+            rowTrans("CalcAsTransDate") = TPResolveSnapTo(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
         End If
 
-        iTC = CInt(Me.taCompany.GetRoundingType(CType(dsiTC, Decimal)))
-        iTS = CInt(Me.taCompany.GetRoundingMinutes(CType(dsiTC, Decimal)))
-        rowTrans("CalcAsTransDate") = TPRound(CDate(rowTrans("CalcAsTransDate")), rowTrans("Status"), iTC, iTS)
+        roundingType = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
+        roundingMinutes = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
+        rowTrans("CalcAsTransDate") = TPRound(CDate(rowTrans("CalcAsTransDate")), rowTrans("Status"), roundingType, roundingMinutes)
 
         ' On-time status is judged from the raw TransDate, not from the snapped or rounded time.
-        rowTrans("OnTimeStatus") = TPResolveOnTime2(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), r)
+        rowTrans("OnTimeStatus") = TPResolveOnTime(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), r)
 
         dsiTS = CDate(rowTrans("CalcAsTransDate"))
 
@@ -1294,13 +1294,13 @@ Partial Public Class FrmKeypad
         tpInsertTrans(rowTrans, "IN")
 
         Dim dsiTS As DateTime
-        Dim dsiTC As Double
+        Dim idxCompany As Double
 
         Dim dt As DataTable
         Dim r As DataRow
 
-        Dim iTC As Integer
-        Dim iTS As Integer
+        Dim roundingType As Integer
+        Dim roundingMinutes As Integer
 
         Dim idxShift As Double = rowTrans("PtrShift")
         Dim idxProfile As Double = rowTrans("PtrProfile")
@@ -1309,18 +1309,18 @@ Partial Public Class FrmKeypad
         dt = Me.TPDataSet.tblShift
         r = dt.Rows(0)
 
-        dsiTC = rowTrans("PtrCompany")
+        idxCompany = rowTrans("PtrCompany")
 
         rowTrans("Snapped") = False
         If Me.taProfile.GetSnapToEnable(idxProfile) Then
-            rowTrans("CalcAsTransDate") = TPResolveSnapTo2(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
+            rowTrans("CalcAsTransDate") = TPResolveSnapTo(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
         End If
 
-        iTC = CInt(Me.taCompany.GetRoundingType(CType(dsiTC, Decimal)))
-        iTS = CInt(Me.taCompany.GetRoundingMinutes(CType(dsiTC, Decimal)))
-        rowTrans("CalcAsTransDate") = TPRound(CDate(rowTrans("CalcAsTransDate")), rowTrans("Status"), iTC, iTS)
+        roundingType = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
+        roundingMinutes = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
+        rowTrans("CalcAsTransDate") = TPRound(CDate(rowTrans("CalcAsTransDate")), rowTrans("Status"), roundingType, roundingMinutes)
 
-        rowTrans("OnTimeStatus") = TPResolveOnTime2(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), r)
+        rowTrans("OnTimeStatus") = TPResolveOnTime(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), r)
 
         dsiTS = CDate(rowTrans("CalcAsTransDate"))
 
@@ -1494,24 +1494,24 @@ Partial Public Class FrmKeypad
                                         tTimeOut = GetFileRemoteTOD()
 
                                         ' Get the shift information
-                                        Dim idxShift2 As Double = r("PtrShift")
+                                        Dim idxShift As Double = r("PtrShift")
 
-                                        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, New Decimal(idxShift2))
-                                        Dim dt2 As DataTable = Me.TPDataSet.tblShift
-                                        Dim r2 As DataRow
+                                        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, New Decimal(idxShift))
+                                        Dim dtShift As DataTable = Me.TPDataSet.tblShift
+                                        Dim rowShift As DataRow
 
-                                        r2 = dt2.Rows(0)
+                                        rowShift = dtShift.Rows(0)
 
                                         If Me.taProfile.GetSnapToEnable(tpProfileIdx) Then
-                                            tTimeOut = TPResolveSnapTo2(1, tTimeOut, False, r2)
+                                            tTimeOut = TPResolveSnapTo(1, tTimeOut, False, rowShift)
                                         End If
 
                                         ' Get the rounding information
                                         Dim idxCompany As Double = r("PtrCompany")
 
-                                        Dim iTC As Integer = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
-                                        Dim iTS As Integer = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
-                                        tTimeOut = TPRound(tTimeOut, 1, iTC, iTS)
+                                        Dim roundingType As Integer = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
+                                        Dim roundingMinutes As Integer = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
+                                        tTimeOut = TPRound(tTimeOut, 1, roundingType, roundingMinutes)
 
                                         Dim TotalMinutes As Integer = DateDiff(DateInterval.Minute, tTimeIn, tTimeOut)
 
@@ -1521,8 +1521,8 @@ Partial Public Class FrmKeypad
                                         ' and AutoLunchTime 30 deducts 2 × 30, leaving 540.
                                         If r("AutoLunch") AndAlso TPTimeBeforeAutoLunch > 0 Then
                                             If TotalMinutes > TPTimeBeforeAutoLunch Then
-                                                Dim fntAuto As Integer = TotalMinutes \ TPTimeBeforeAutoLunch
-                                                TotalMinutes -= fntAuto * r("AutoLunchTime")
+                                                Dim lunchCount As Integer = TotalMinutes \ TPTimeBeforeAutoLunch
+                                                TotalMinutes -= lunchCount * r("AutoLunchTime")
                                             End If
                                         End If
 
@@ -1778,7 +1778,8 @@ Partial Public Class FrmKeypad
     ''' Collects Data1PromptLength digits; the key arriving when JobKeyCount equals length - 1
     ''' completes the entry. Example: with length 4, three keys are stored and the fourth finishes.
     ''' With Job1Enable on, the number must match a job, whose idxJob goes into PtrJob1. Otherwise
-    ''' the digits are kept as text in userDefined1, so leading zeros survive there but not in JN.
+    ''' the digits are kept as text in userDefined1, so leading zeros survive there but not in
+    ''' jobNumber.
     ''' </summary>
     Function tpProcessJobNumberKey(ByVal Key As String) As Boolean
 
@@ -1794,10 +1795,10 @@ Partial Public Class FrmKeypad
             ' the description, else store it in the Transaction table in the PtrJob1 field.
             ' Proceed to fill in the the user defined fields
             JobKeyStr = JobKeyStr & Key
-            Dim JN As Integer = CInt(Val(JobKeyStr))
+            Dim jobNumber As Integer = CInt(Val(JobKeyStr))
 
             If dtSystem.Rows(0)("Job1Enable") Then
-                taJob.FillByJobNumber(TPDataSet.tblJob, JN)
+                taJob.FillByJobNumber(TPDataSet.tblJob, jobNumber)
                 Dim dtJob As DataTable
                 dtJob = TPDataSet.Tables("tblJob")
                 If dtJob.Rows.Count > 0 Then
@@ -2293,14 +2294,14 @@ Partial Public Class FrmKeypad
 
                             Dim r As DataRow = dtMain.Rows(0)
 
-                            Dim pf As Double = r("idxProfile")
-                            tpProfileIdx = pf
+                            Dim idxProfile As Double = r("idxProfile")
+                            tpProfileIdx = idxProfile
 
                             ' Unlike a keyed ID, a badge looks back from a fixed early date rather
                             ' than from the shift week. The arrow therefore reflects the latest
                             ' punch on record.
                             ClockDate = CDate("2010-01-01")
-                            Me.taTrans.FillByLastRecord(Me.TPDataSet.tblTransactions, New Decimal(pf), ClockDate, Now())
+                            Me.taTrans.FillByLastRecord(Me.TPDataSet.tblTransactions, New Decimal(idxProfile), ClockDate, Now())
                             dtTrans = Me.TPDataSet.tblTransactions
 
                             If dtTrans.Rows.Count > 0 Then
@@ -2813,30 +2814,30 @@ Partial Public Class FrmKeypad
     ''' ignored.
     ''' </summary>
     Function tpCheckForUpdates() As Boolean
-        Dim P1 As New System.Diagnostics.ProcessStartInfo
+        Dim startInfo As New System.Diagnostics.ProcessStartInfo
         Dim FullPathName As String
         Dim FolderName As String
-        Dim ProgramName As Integer
+        Dim processID As Integer
 
         ' The update checker is located in the parent folder of the application folder
         FullPathName = System.Windows.Forms.Application.StartupPath
         FolderName = System.IO.Path.GetDirectoryName(FullPathName)
         Try
-            P1.FileName = FolderName & "\tpUpdateChecker.exe"
-            Dim PName() As Process
+            startInfo.FileName = FolderName & "\tpUpdateChecker.exe"
+            Dim processes() As Process
             If System.Diagnostics.Process.GetProcessesByName("tpUpdateChecker").Length > 0 Then
-                PName = System.Diagnostics.Process.GetProcesses()
-                For i As Integer = 0 To PName.GetUpperBound(0)
-                    If PName(i).ProcessName = "tpUpdateChecker" Then
-                        ProgramName = PName(i).Id
+                processes = System.Diagnostics.Process.GetProcesses()
+                For i As Integer = 0 To processes.GetUpperBound(0)
+                    If processes(i).ProcessName = "tpUpdateChecker" Then
+                        processID = processes(i).Id
                         Exit For
                     End If
                 Next
-                AppActivate(ProgramName)
+                AppActivate(processID)
 
             Else
                 Try
-                    Dim pros As Process = System.Diagnostics.Process.Start(P1)
+                    Dim pros As Process = System.Diagnostics.Process.Start(startInfo)
                 Catch ex As Exception
                     MsgBox("Failed to launch ZalvaRex Update Checker." & vbNewLine & vbNewLine & "Check to make sure that ZalvaRex Update Checker is installed on this computer.", vbExclamation)
                 End Try
@@ -2850,27 +2851,27 @@ Partial Public Class FrmKeypad
     ''' instance that is already running.
     ''' </summary>
     Function tpAutoCheckForUpdates() As Boolean
-        Dim P1 As New System.Diagnostics.ProcessStartInfo
-        Dim ProgramName As Integer
+        Dim startInfo As New System.Diagnostics.ProcessStartInfo
+        Dim processID As Integer
         Dim FullPathName As String
         Try
             FullPathName = System.Windows.Forms.Application.StartupPath
-            P1.FileName = FullPathName & "\DalnoLixUpdater.exe"
-            P1.Arguments = "/silent" ' Silently start the updater
-            Dim PName() As Process
+            startInfo.FileName = FullPathName & "\DalnoLixUpdater.exe"
+            startInfo.Arguments = "/silent" ' Silently start the updater
+            Dim processes() As Process
             If System.Diagnostics.Process.GetProcessesByName("DalnoLixUpdater").Length > 0 Then
-                PName = System.Diagnostics.Process.GetProcesses()
-                For i As Integer = 0 To PName.GetUpperBound(0)
-                    If PName(i).ProcessName = "DalnoLixUpdater" Then
-                        ProgramName = PName(i).Id
+                processes = System.Diagnostics.Process.GetProcesses()
+                For i As Integer = 0 To processes.GetUpperBound(0)
+                    If processes(i).ProcessName = "DalnoLixUpdater" Then
+                        processID = processes(i).Id
                         Exit For
                     End If
                 Next
-                AppActivate(ProgramName)
+                AppActivate(processID)
 
             Else
                 Try
-                    System.Diagnostics.Process.Start(P1)
+                    System.Diagnostics.Process.Start(startInfo)
                 Catch ex As Exception
                     MsgBox("Failed to launch ZalvaRex PC Updater." & vbNewLine & vbNewLine & "Check to make sure that ZalvaRex PC Updater is installed on this computer.", vbExclamation)
                 End Try

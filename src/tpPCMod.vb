@@ -456,8 +456,8 @@ Module tpPCMod
         End If
         ' The default location is fetched from tblLocation on every call, even when the row has
         ' its own Location.
-        Dim tblLoc As New TPDataSetTableAdapters.tblLocationTableAdapter()
-        tpPC.Location = tblLoc.GetDefaultLocationName() 'Default to Default Location
+        Dim taLocation As New TPDataSetTableAdapters.tblLocationTableAdapter()
+        tpPC.Location = taLocation.GetDefaultLocationName() 'Default to Default Location
         If Not (IsDBNull(R("Location"))) Then
             tpPC.Location = CType(R("Location"), String)
         End If
@@ -748,8 +748,8 @@ Module tpPCMod
     End Sub
 
     Public Function GetSoftwareVersion() As String
-        Dim ass As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-        Dim name As System.Reflection.AssemblyName = ass.GetName()
+        Dim thisAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+        Dim name As System.Reflection.AssemblyName = thisAssembly.GetName()
         Dim temp As String = name.Version.Major & "." & name.Version.Minor & "." & name.Version.Build
 
         Return temp

@@ -228,16 +228,16 @@ Module tpRegistryMod
         'Required functions: None
         'Known bugs: None
 
-        Dim strRegKey As RegistryKey
+        Dim regKey As RegistryKey
 
         tpSetRegEntry = True
         Try
             If RegCatagory = "CurrentUser" Then
-                strRegKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
-                If strRegKey IsNot Nothing Then
-                    strRegKey.SetValue(RegEntry, RegValue)
+                regKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
+                If regKey IsNot Nothing Then
+                    regKey.SetValue(RegEntry, RegValue)
                 End If
-                strRegKey.Close()
+                regKey.Close()
             End If
         Catch
             tpSetRegEntry = False
@@ -263,25 +263,25 @@ Module tpRegistryMod
         'Required functions: None
         'Known bugs: None
 
-        Dim strRegKey As RegistryKey
+        Dim regKey As RegistryKey
         Dim strTemp As String
 
         tpDelRegEntry = True
         Try
-            ' Any category other than "CurrentUser" leaves strRegKey unset, so Close fails and the
+            ' Any category other than "CurrentUser" leaves regKey unset, so Close fails and the
             ' result is False.
             If RegCatagory = "CurrentUser" Then
-                strRegKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
-                If strRegKey IsNot Nothing Then
+                regKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
+                If regKey IsNot Nothing Then
                     ' A missing value reads as Nothing, which compares equal to "" here, so
                     ' nothing is deleted and the result stays True.
-                    strTemp = strRegKey.GetValue(RegEntry)
+                    strTemp = regKey.GetValue(RegEntry)
                     If strTemp <> "" Then
-                        strRegKey.DeleteValue(RegEntry)
+                        regKey.DeleteValue(RegEntry)
                     End If
                 End If
             End If
-            strRegKey.Close()
+            regKey.Close()
         Catch ex As Exception
             tpDelRegEntry = False
         End Try
@@ -307,19 +307,19 @@ Module tpRegistryMod
         'Required functions: None
         'Known bugs: None
 
-        Dim strRegKey As RegistryKey
+        Dim regKey As RegistryKey
 
         tpDelRegKey = True
         Try
             If RegCatagory = "CurrentUser" Then
-                strRegKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
-                If strRegKey IsNot Nothing Then
+                regKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
+                If regKey IsNot Nothing Then
                     ' DeleteSubKey fails when the subkey is missing or still has subkeys of its
                     ' own; either way the result is False.
-                    strRegKey.DeleteSubKey(RegEntry)
+                    regKey.DeleteSubKey(RegEntry)
                 End If
             End If
-            strRegKey.Close()
+            regKey.Close()
         Catch ex As Exception
             tpDelRegKey = False
         End Try
@@ -346,7 +346,7 @@ Module tpRegistryMod
         '           Boolean
         'Required functions: None
         'Known bugs: None
-        Dim strRegKey As RegistryKey
+        Dim regKey As RegistryKey
         Dim varTemp As Object
         Dim varReturn As Object
 
@@ -361,21 +361,21 @@ Module tpRegistryMod
 
         ' RegCatagory is case sensitive
         If RegCatagory = "CurrentUser" Then
-            ' A missing key leaves strRegKey as Nothing, so Close below throws to the caller. The
+            ' A missing key leaves regKey as Nothing, so Close below throws to the caller. The
             ' key must exist first.
-            strRegKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
-            If strRegKey IsNot Nothing Then
-                varTemp = strRegKey.GetValue(RegEntry, varReturn)
+            regKey = Registry.CurrentUser.OpenSubKey(RegPath, True)
+            If regKey IsNot Nothing Then
+                varTemp = regKey.GetValue(RegEntry, varReturn)
                 If varTemp = varReturn Then
                     ' SetValue stores a Boolean default as its string form, "True" or "False",
                     ' which is why the Boolean marker is the string "False".
-                    strRegKey.SetValue(RegEntry, RegDefValue)
+                    regKey.SetValue(RegEntry, RegDefValue)
                     varReturn = RegDefValue
                 Else
                     varReturn = varTemp
                 End If
             End If
-            strRegKey.Close()
+            regKey.Close()
         End If
 
         Return varReturn
@@ -390,19 +390,19 @@ Module tpRegistryMod
         '         program run from this computer.
         'PARAMETERS: None
         'RETURNS: 
-        Dim strRegKey As RegistryKey
+        Dim regKey As RegistryKey
 
         Dim strPath As String
 
         strPath = "Software\ZalvaRex Corporation\Time and Attendance IV\Remote\"
-        strRegKey = Registry.CurrentUser.OpenSubKey(strPath, True)
+        regKey = Registry.CurrentUser.OpenSubKey(strPath, True)
 
-        If strRegKey Is Nothing Then
+        If regKey Is Nothing Then
             Return True
         End If
 
-        strRegKey.DeleteValue("Remote", False)
-        strRegKey.Close()
+        regKey.DeleteValue("Remote", False)
+        regKey.Close()
 
         Return True
     End Function
@@ -415,10 +415,10 @@ Module tpRegistryMod
     Public Function TPGetDataPath() As Boolean
         'Based on current user and the computer on which the app is running.
         Dim slName As String
-        Dim strRegKey As RegistryKey
-        Dim lDrive As Integer
+        Dim regKey As RegistryKey
+        Dim remoteNameLength As Integer
         Dim strPath As String, rc As Integer
-        Dim strComputerName As String, strRoot As String
+        Dim remoteName As String, strRoot As String
 
         slName = tpAppPath.Root & "\DataPath.txt"
         If File.Exists(slName) Then
@@ -436,23 +436,23 @@ Module tpRegistryMod
         'Get default data path for current user from the registry
         strPath = "Software\ZalvaRex Corporation\Time and Attendance IV\DataPath\"
         If Not CreateRegistryPathKeys(strPath, "CurrentUser") Then Return False
-        strRegKey = Registry.CurrentUser.OpenSubKey(strPath, True)
-        If strRegKey Is Nothing Then
+        regKey = Registry.CurrentUser.OpenSubKey(strPath, True)
+        If regKey Is Nothing Then
             Return False
         End If
 
         ' Value "0" is the current folder; "1" to "9" are the recent list as written by
         ' TPUpdateDataPathRegistry.
-        tpDataPath.Root = CStr(strRegKey.GetValue("0", ""))
-        tpDataPath.Root1 = CStr(strRegKey.GetValue("1", ""))
-        tpDataPath.Root2 = CStr(strRegKey.GetValue("2", ""))
-        tpDataPath.Root3 = CStr(strRegKey.GetValue("3", ""))
-        tpDataPath.Root4 = CStr(strRegKey.GetValue("4", ""))
-        tpDataPath.Root5 = CStr(strRegKey.GetValue("5", ""))
-        tpDataPath.Root6 = CStr(strRegKey.GetValue("6", ""))
-        tpDataPath.Root7 = CStr(strRegKey.GetValue("7", ""))
-        tpDataPath.Root8 = CStr(strRegKey.GetValue("8", ""))
-        tpDataPath.Root9 = CStr(strRegKey.GetValue("9", ""))
+        tpDataPath.Root = CStr(regKey.GetValue("0", ""))
+        tpDataPath.Root1 = CStr(regKey.GetValue("1", ""))
+        tpDataPath.Root2 = CStr(regKey.GetValue("2", ""))
+        tpDataPath.Root3 = CStr(regKey.GetValue("3", ""))
+        tpDataPath.Root4 = CStr(regKey.GetValue("4", ""))
+        tpDataPath.Root5 = CStr(regKey.GetValue("5", ""))
+        tpDataPath.Root6 = CStr(regKey.GetValue("6", ""))
+        tpDataPath.Root7 = CStr(regKey.GetValue("7", ""))
+        tpDataPath.Root8 = CStr(regKey.GetValue("8", ""))
+        tpDataPath.Root9 = CStr(regKey.GetValue("9", ""))
 
         If tpDataPath.Root = "" Then
             'Never return false - just get the path from the user.
@@ -460,25 +460,25 @@ Module tpRegistryMod
             tpDataPath.Drive = ""
             tpDataPath.Root = ""
             tpDataPath.UNC = ""
-            strRegKey.Close()
+            regKey.Close()
             Return True
         End If
 
-        strRegKey.Close()
+        regKey.Close()
 
 GetDataPath:
         'Convert datapath of root drive to UNC
-        strComputerName = New String(" "c, 260)
-        lDrive = 260 '-> place datapath root this way incase it is a particularlly deep path.
+        remoteName = New String(" "c, 260)
+        remoteNameLength = 260 '-> place datapath root this way incase it is a particularlly deep path.
 
         tpDataPath.Drive = Path.GetPathRoot(tpDataPath.Root).Replace("\", "") 'this results in  Path.GetPathRoot("C:\bob") = C:
-        rc = WNetGetConnection(tpDataPath.Drive, strComputerName, lDrive)
-        strComputerName = Trim(strComputerName)
-        strComputerName = tpTrimNull(strComputerName)
+        rc = WNetGetConnection(tpDataPath.Drive, remoteName, remoteNameLength)
+        remoteName = Trim(remoteName)
+        remoteName = tpTrimNull(remoteName)
         ' When nothing comes back, UNC is left empty and GetFileRemoteTOD falls back to the local
         ' clock.
-        If strComputerName.Length > 0 Then
-            tpDataPath.UNC = strComputerName.Substring(0, strComputerName.Length - 1)
+        If remoteName.Length > 0 Then
+            tpDataPath.UNC = remoteName.Substring(0, remoteName.Length - 1)
         Else
             tpDataPath.UNC = ""
         End If
@@ -497,71 +497,71 @@ GetDataPath:
     ''' </summary>
     Public Function TPUpdateDataPathRegistry() As Boolean
 
-        Dim strRegKey As RegistryKey
+        Dim regKey As RegistryKey
         Dim strPath As String
         Dim i, i1 As Integer
         Dim sIndex As String
 
         'Update the registry with the new datapaths
         strPath = "Software\ZalvaRex Corporation\Time and Attendance IV\DataPath\"
-        strRegKey = Registry.CurrentUser.OpenSubKey(strPath, True)
+        regKey = Registry.CurrentUser.OpenSubKey(strPath, True)
 
-        strRegKey.SetValue("0", tpDataPath.Root)
+        regKey.SetValue("0", tpDataPath.Root)
 
         sIndex = "1"
         If tpDataPath.Root1 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root1)
+            regKey.SetValue(sIndex, tpDataPath.Root1)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root2 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root2)
+            regKey.SetValue(sIndex, tpDataPath.Root2)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root3 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root3)
+            regKey.SetValue(sIndex, tpDataPath.Root3)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root4 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root4)
+            regKey.SetValue(sIndex, tpDataPath.Root4)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root5 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root5)
+            regKey.SetValue(sIndex, tpDataPath.Root5)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root6 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root6)
+            regKey.SetValue(sIndex, tpDataPath.Root6)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root7 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root7)
+            regKey.SetValue(sIndex, tpDataPath.Root7)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root8 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root8)
+            regKey.SetValue(sIndex, tpDataPath.Root8)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         If tpDataPath.Root9 <> "" Then
-            strRegKey.SetValue(sIndex, tpDataPath.Root9)
+            regKey.SetValue(sIndex, tpDataPath.Root9)
             sIndex = CStr(CDbl(sIndex) + 1)
         End If
 
         ' When all nine recent folders are set, sIndex is "10" and the loop does not run.
         i = CInt(sIndex)
         For i1 = i To 9
-            strRegKey.SetValue(sIndex, "")
+            regKey.SetValue(sIndex, "")
             sIndex = CStr(CDbl(sIndex) + 1)
         Next
 
-        strRegKey.Close()
+        regKey.Close()
 
     End Function
 

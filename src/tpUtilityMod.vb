@@ -124,7 +124,7 @@ Module tpUtilityMod
     ''' shift's start that day counts from the start, an OUT within it of the end counts at the
     ''' end. Snapped tells whether the time moved; other times and statuses come back unchanged.
     ''' </summary>
-    Public Function TPResolveSnapTo2(ByVal Status As Integer, ByVal TransDate As DateTime, ByRef Snapped As Boolean, ByVal ShiftRow As DataRow) As DateTime
+    Public Function TPResolveSnapTo(ByVal Status As Integer, ByVal TransDate As DateTime, ByRef Snapped As Boolean, ByVal ShiftRow As DataRow) As DateTime
         Dim Result As DateTime = TransDate
 
         If Status = tpPCMod.TPStatus.ClockIn Or Status = tpPCMod.TPStatus.ClockOut Then
@@ -169,7 +169,7 @@ Module tpUtilityMod
     ''' Whole minutes from the shift's start (IN) or end (OUT) that day to the punch: positive
     ''' after it, negative before it, 0 on time.
     ''' </summary>
-    Public Function TPResolveOnTime2(ByVal Status As Integer, ByVal TransDate As DateTime, ByVal ShiftRow As DataRow) As Integer
+    Public Function TPResolveOnTime(ByVal Status As Integer, ByVal TransDate As DateTime, ByVal ShiftRow As DataRow) As Integer
         Return CInt(Fix((TransDate - tpShiftTime(Status, TransDate, ShiftRow)).TotalMinutes))
     End Function
 

@@ -22,7 +22,7 @@ Public Class UtilityTests
     <InlineData(TPStatus.ClockOut, "09:00", "09:00", False)>
     Public Sub SnapToShiftWithinWindow(status As Integer, punch As String, expected As String, expectedSnapped As Boolean)
         Dim snapped As Boolean = Not expectedSnapped
-        Dim result As DateTime = tpUtilityMod.TPResolveSnapTo2(status, CDate(Day & punch), snapped, Shift())
+        Dim result As DateTime = tpUtilityMod.TPResolveSnapTo(status, CDate(Day & punch), snapped, Shift())
         Assert.Equal(CDate(Day & expected), result)
         Assert.Equal(expectedSnapped, snapped)
     End Sub
@@ -46,7 +46,7 @@ Public Class UtilityTests
     <InlineData(TPStatus.ClockOut, "16:50", -10, "Early 10")>
     <InlineData(TPStatus.ClockOut, "17:03", 3, "Late 3")>
     Public Sub OnTimeAgainstShiftStartOrEnd(status As Integer, punch As String, expected As Integer, text As String)
-        Dim value As Integer = tpUtilityMod.TPResolveOnTime2(status, CDate(Day & punch), Shift())
+        Dim value As Integer = tpUtilityMod.TPResolveOnTime(status, CDate(Day & punch), Shift())
         Assert.Equal(expected, value)
         Assert.Equal(text, tpUtilityMod.TPOnTime(value))
     End Sub
