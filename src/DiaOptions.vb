@@ -18,66 +18,53 @@ Public Class DiaOptions
 
             If cmbBoxHotKey.Text.Contains("Alt") = True Then
                 ' This skips the four characters of "Alt ". "Alt Q" leaves "Q", and Asc gives 81.
-                ' The third argument is 1 for Alt, 2 for Ctrl and 4 for Shift.
                 Dim hotKeyStr As String = cmbBoxHotKey.Text.Substring(4)
                 Dim hotKeyChr As Integer = Asc(hotKeyStr)
-                HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 1, hotKeyChr)
+                HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.Alt, hotKeyChr)
             End If
 
             If cmbBoxHotKey.Text.Contains("Ctrl") = True Then
                 ' This skips the five characters of "Ctrl ".
                 Dim hotKeyStr As String = cmbBoxHotKey.Text.Substring(5)
                 Dim hotKeyChr As Integer = Asc(hotKeyStr)
-                HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 2, hotKeyChr)
+                HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.Control, hotKeyChr)
             End If
 
             If cmbBoxHotKey.Text.Contains("Shift") = True Then
                 ' This skips the six characters of "Shift ".
                 Dim hotKeyStr As String = cmbBoxHotKey.Text.Substring(6)
                 Dim hotKeyChr As Integer = Asc(hotKeyStr)
-                HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 4, hotKeyChr)
+                HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.Shift, hotKeyChr)
             End If
 
             ' Only "F1" to "F12" give a number after their first character. "Alt A" gives "lt A"
-            ' and is skipped. The key codes run from &H70 for F1 up by one, so F10 is &H79.
+            ' and is skipped.
             If IsNumeric(Mid(cmbBoxHotKey.Text, 2)) = True Then
                 Select Case cmbBoxHotKey.Text.Substring(1)
                     Case 1
-                        'F1
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H70)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F1)
                     Case 2
-                        'F2
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H71)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F2)
                     Case 3
-                        'F3
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H72)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F3)
                     Case 4
-                        'F4
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H73)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F4)
                     Case 5
-                        'F5
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H74)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F5)
                     Case 6
-                        'F6
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H75)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F6)
                     Case 7
-                        'F7
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H76)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F7)
                     Case 8
-                        'F8
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H77)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F8)
                     Case 9
-                        'F9
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H78)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F9)
                     Case 10
-                        'F10
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H79)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F10)
                     Case 11
-                        'F11
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H7A)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F11)
                     Case 12
-                        'F12
-                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, 0, &H7B)
+                        HotKeyMod.RegisterHotKey(FrmKeypad.Handle, 100, HotKeyMod.KeyModifiers.NoMod, Keys.F12)
 
                 End Select
 

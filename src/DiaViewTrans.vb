@@ -114,8 +114,8 @@ Public Class DiaViewTrans
             End If
         ElseIf columnName = "ColOnTime" Then
             Dim cellValue As Integer = Me.DGVTrans.Item("ColOnTime", e.RowIndex).Value
-            ' Both -1000000 and 0 show blank; any other value is passed to TPOnTime.
-            If (cellValue = -1000000) Then
+            ' Both Dash and 0 show blank; any other value is passed to TPOnTime.
+            If (cellValue = tpPCMod.TP_TotalValues.Dash) Then
                 e.Value = " "
             ElseIf (cellValue = 0) Then
                 e.Value = " "

@@ -33,7 +33,7 @@ Partial Public Class FrmKeypad
                 diag.ShowDialog()
 
                 If tpPCMod.tpPC.EnableMinimize Then
-                    tmrMinimize.Interval = 10000
+                    tmrMinimize.Interval = TPMinimize
                     tmrMinimize.Enabled = True
                 End If
             End If
@@ -143,8 +143,7 @@ Partial Public Class FrmKeypad
                     ' evaluation entry asks for a product key each time.
                     If Not CheckPCLicense() Then
                         Dim response As Integer = MsgBox("Do you want to connect to a different database?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
-                        ' 6 is the Yes result of MsgBox.
-                        If response = 6 Then
+                        If response = MsgBoxResult.Yes Then
                             ' Configure database settings model dialog box & wait for user to respond
                             ' If user says yes to configure it then display the dialog box
                             ' Else User said no so exit the program
@@ -427,7 +426,7 @@ Partial Public Class FrmKeypad
 
         If tpPC.EnableMinimize Then
             tmrMinimize.Enabled = True
-            tmrMinimize.Interval = 10000
+            tmrMinimize.Interval = TPMinimize
             Dim HK As String = GetHotKey(tpPC.HotKey)
             Dim virtualKey As Integer
 
@@ -517,9 +516,9 @@ Partial Public Class FrmKeypad
     End Function
 
     Protected Overrides Sub WndProc(ByRef m As Message)
-        ' &H312 is WM_HOTKEY, and WParam carries the id given to RegisterHotKey. Turning Enabled
-        ' off and on again restarts the ten-second minimize countdown from zero.
-        If m.Msg = &H312 Then
+        ' WParam carries the id given to RegisterHotKey. Turning Enabled off and on again restarts
+        ' the ten-second minimize countdown from zero.
+        If m.Msg = HotKeyMod.WM_HOTKEY Then
             '////////////////////////////////////////////////////////////////
             'Enable shortcut call of application when hotkey is pressed
             '////////////////////////////////////////////////////////////////
@@ -527,7 +526,7 @@ Partial Public Class FrmKeypad
                 Case "100"
                     Me.WindowState = FormWindowState.Normal
                     tmrMinimize.Enabled = False
-                    tmrMinimize.Interval = 10000
+                    tmrMinimize.Interval = TPMinimize
                     tmrMinimize.Enabled = True
 
             End Select
@@ -899,7 +898,7 @@ Partial Public Class FrmKeypad
 
         ' Make sure the system is minimized if not allowed to display the keypad
         tmrMinimize.Enabled = False
-        tmrMinimize.Interval = 10000
+        tmrMinimize.Interval = TPMinimize
         tmrMinimize.Enabled = True
 
         ' =========================================
@@ -1487,9 +1486,9 @@ Partial Public Class FrmKeypad
                                         PicOut.Visible = False
 
                                         ' For an open shift the hours run up to now. The current
-                                        ' time is snapped and rounded the way a real punch would
-                                        ' be, with status value 1 passed, and the minutes since
-                                        ' the IN are added to the earlier closed punches.
+                                        ' time is snapped and rounded as an IN punch would be,
+                                        ' and the minutes since the IN are added to the earlier
+                                        ' closed punches.
                                         tTimeIn = CDate(dtTrans.Rows(0)("CalcAsTransDate"))
                                         tTimeOut = GetFileRemoteTOD()
 
@@ -1503,7 +1502,7 @@ Partial Public Class FrmKeypad
                                         rowShift = dtShift.Rows(0)
 
                                         If Me.taProfile.GetSnapToEnable(tpProfileIdx) Then
-                                            tTimeOut = TPResolveSnapTo(1, tTimeOut, False, rowShift)
+                                            tTimeOut = TPResolveSnapTo(tpPCMod.TPStatus.ClockIn, tTimeOut, False, rowShift)
                                         End If
 
                                         ' Get the rounding information
@@ -1511,7 +1510,7 @@ Partial Public Class FrmKeypad
 
                                         Dim roundingType As Integer = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
                                         Dim roundingMinutes As Integer = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
-                                        tTimeOut = TPRound(tTimeOut, 1, roundingType, roundingMinutes)
+                                        tTimeOut = TPRound(tTimeOut, tpPCMod.TPStatus.ClockIn, roundingType, roundingMinutes)
 
                                         Dim TotalMinutes As Integer = DateDiff(DateInterval.Minute, tTimeIn, tTimeOut)
 
@@ -2065,7 +2064,7 @@ Partial Public Class FrmKeypad
 
         If tpPC.EnableMinimize Then
             tmrMinimize.Enabled = True
-            tmrMinimize.Interval = 10000
+            tmrMinimize.Interval = TPMinimize
         End If
 
 
@@ -2115,7 +2114,7 @@ Partial Public Class FrmKeypad
             ta2700.Connection.ConnectionString = My.Settings("NetworkConnectionString")
             If Not CheckPCLicense() Then
                 Dim response As Integer = MsgBox("Do you want to connect to a different database?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
-                If response = 6 Then
+                If response = MsgBoxResult.Yes Then
                     ' Configure database settings model dialog box & wait for user to respond
                     ' If user says yes to configure it then display the dialog box
                     ' Else User said no so exit the program
@@ -2577,7 +2576,7 @@ Partial Public Class FrmKeypad
         tpCheckForUpdates()
         If tpPC.EnableMinimize Then
             tmrMinimize.Enabled = True
-            tmrMinimize.Interval = 10000
+            tmrMinimize.Interval = TPMinimize
         End If
     End Sub
 
@@ -2587,7 +2586,7 @@ Partial Public Class FrmKeypad
 
         If tpPC.EnableMinimize Then
             tmrMinimize.Enabled = True
-            tmrMinimize.Interval = 10000
+            tmrMinimize.Interval = TPMinimize
         End If
     End Sub
 
@@ -2609,7 +2608,7 @@ Partial Public Class FrmKeypad
         If tpPCMod.btnViewEnable Then
             diagViewTrans.ShowDialog()
             If tpPC.EnableMinimize Then
-                tmrMinimize.Interval = 10000
+                tmrMinimize.Interval = TPMinimize
                 tmrMinimize.Enabled = True
             End If
         End If
@@ -2628,7 +2627,7 @@ Partial Public Class FrmKeypad
     ''' </summary>
     Private Sub FrmKeypad_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If IsDragging = True Then
-            tmrMinimize.Interval = 10000
+            tmrMinimize.Interval = TPMinimize
             Dim NewLocation As Point = Me.PointToScreen(New Point(e.X, e.Y))
             NewLocation.Offset(ClickedPoint.X * -1, _
                                (ClickedPoint.Y + SystemInformation.CaptionHeight + _
