@@ -25,7 +25,7 @@ Public NotInheritable Class DiaAbout
             lblEdition.Text = "Enterprise Edition"
         End If
         ' Revision is left out, so 5.2.1043.0 shows "Version: 5.2     Build:1043".
-        lblVersion.Text = "Version: " & CType(assemblyName.Version.Major, String) & "." & CType(assemblyName.Version.Minor, String) & "     Build:" & assemblyName.Version.Build
+        lblVersion.Text = "Version: " & assemblyName.Version.Major & "." & assemblyName.Version.Minor & "     Build:" & assemblyName.Version.Build
         lblDataPathValue.Text = System.IO.Path.GetDirectoryName(tpDataPath.Database)
         lblAppPathValue.Text = System.IO.Path.GetDirectoryName(assemblyInfo.Location)
         lblComputerName.Text = System.Windows.Forms.SystemInformation.ComputerName

@@ -238,7 +238,7 @@ Public Class DiaOptions
                     If IsNumeric(dt.Rows(iRow)("UserID")) Then
                         iUserID = CInt(Val(dt.Rows(iRow)("UserID")))
                         ' Pads to four digits, so 42 becomes "0042" and 12345 stays "12345".
-                        sUserID = iUserID.ToString.PadLeft(4, Chr(48))
+                        sUserID = iUserID.ToString.PadLeft(4, "0"c)
                         If dacUserAccess.UserEnabled(CShort(iUserID)) Then
                             dgvUsers.Rows.Add(True, sUserID, dt.Rows(iRow)("NameDisplay"), dt.Rows(iRow)("NameLocation"), dt.Rows(iRow)("NameDepartment"))
                         Else

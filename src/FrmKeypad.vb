@@ -941,8 +941,7 @@ Partial Public Class FrmKeypad
                             If Not tpDataPath.Cloud AndAlso Not tpSelectAll Then
                                 ' If we are using the ENTERPRISE Version and the select all field is not checked then
                                 ' Check if the user is blocked by looking at the UserEnable field in the tblPCUserAccess table
-                                Dim tmpBool As Boolean? = (tpUA.UserEnabled(CShort(VUID)) = 0)
-                                If tmpBool.GetValueOrDefault Then proceed = False
+                                If tpUA.UserEnabled(VUID) = 0 Then proceed = False
                             End If
 
                             If proceed Then
@@ -1082,7 +1081,6 @@ Partial Public Class FrmKeypad
     Sub ProcessDirectOUT()
         tpInsertTrans(rowTrans, "OUT")
 
-        Dim dsiTS As DateTime
         Dim idxCompany As Double
 
         Dim dt As DataTable
@@ -1095,7 +1093,7 @@ Partial Public Class FrmKeypad
         Dim idxShift As Double = rowTrans("PtrShift")
         Dim idxProfile As Double = rowTrans("PtrProfile")
 
-        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, New Decimal(idxShift))
+        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, idxShift)
         dt = Me.TPDataSet.tblShift
         r = dt.Rows(0)
 
@@ -1108,16 +1106,14 @@ Partial Public Class FrmKeypad
             rowTrans("CalcAsTransDate") = TPResolveSnapTo(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
         End If
 
-        roundingType = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
-        roundingMinutes = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
+        roundingType = CInt(Me.taCompany.GetRoundingType(idxCompany))
+        roundingMinutes = CInt(Me.taCompany.GetRoundingMinutes(idxCompany))
         rowTrans("CalcAsTransDate") = TPRound(CDate(rowTrans("CalcAsTransDate")), rowTrans("Status"), roundingType, roundingMinutes)
 
         ' On-time status is judged from the raw TransDate, not from the snapped or rounded time.
         rowTrans("OnTimeStatus") = TPResolveOnTime(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), r)
 
-        dsiTS = CDate(rowTrans("CalcAsTransDate"))
-
-        Line2 = "     " & Format(dsiTS, "MMM d  h:mm tt")
+        Line2 = "     " & Format(CDate(rowTrans("CalcAsTransDate")), "MMM d  h:mm tt")
 
         rowTrans("StationName") = tpPC.ClockName.Trim()
 
@@ -1131,7 +1127,7 @@ Partial Public Class FrmKeypad
 
             ' The hours shown are tpPCMod.RunTime in minutes divided by 60; for example, 545 gives
             ' 9.08. RunTime comes from the earlier user lookup, not from this punch.
-            If Me.taProfile.GetException(CType(tpProfileIdx, Decimal)) Then
+            If Me.taProfile.GetException(tpProfileIdx) Then
                 ' Make sure the Exception is changed to 1
                 Line2 = "     Hours: --:--  "
             Else
@@ -1292,7 +1288,6 @@ Partial Public Class FrmKeypad
     Sub ProcessDirectIN()
         tpInsertTrans(rowTrans, "IN")
 
-        Dim dsiTS As DateTime
         Dim idxCompany As Double
 
         Dim dt As DataTable
@@ -1304,7 +1299,7 @@ Partial Public Class FrmKeypad
         Dim idxShift As Double = rowTrans("PtrShift")
         Dim idxProfile As Double = rowTrans("PtrProfile")
 
-        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, New Decimal(idxShift))
+        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, idxShift)
         dt = Me.TPDataSet.tblShift
         r = dt.Rows(0)
 
@@ -1315,15 +1310,13 @@ Partial Public Class FrmKeypad
             rowTrans("CalcAsTransDate") = TPResolveSnapTo(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), rowTrans("Snapped"), r)
         End If
 
-        roundingType = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
-        roundingMinutes = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
+        roundingType = CInt(Me.taCompany.GetRoundingType(idxCompany))
+        roundingMinutes = CInt(Me.taCompany.GetRoundingMinutes(idxCompany))
         rowTrans("CalcAsTransDate") = TPRound(CDate(rowTrans("CalcAsTransDate")), rowTrans("Status"), roundingType, roundingMinutes)
 
         rowTrans("OnTimeStatus") = TPResolveOnTime(CInt(rowTrans("Status")), CDate(rowTrans("TransDate")), r)
 
-        dsiTS = CDate(rowTrans("CalcAsTransDate"))
-
-        Line2 = "     " & Format(dsiTS, "MMM d  h:mm tt")
+        Line2 = "     " & Format(CDate(rowTrans("CalcAsTransDate")), "MMM d  h:mm tt")
 
 
         rowTrans("StationName") = tpPC.ClockName.Trim()
@@ -1334,7 +1327,7 @@ Partial Public Class FrmKeypad
         ' Calculate the total number of hours at this point
         If tpPC.DisplayHours Then
 
-            If Me.taProfile.GetException(CType(tpProfileIdx, Decimal)) Then
+            If Me.taProfile.GetException(tpProfileIdx) Then
                 ' Make sure the Exception is changed to 1
                 Line2 = "     Hours: --:--  "
             Else
@@ -1441,10 +1434,7 @@ Partial Public Class FrmKeypad
                                 PicOut.Visible = False
                                 PicOut.BringToFront()
                         End Select
-
-                        Dim tt As DateTime
-                        tt = dtTrans.Rows(0)("CalcAsTransDate")
-                        Line2 = "     " & Format(tt, "MMM d  h:mm tt")
+                        Line2 = "     " & Format(CDate(dtTrans.Rows(0)("CalcAsTransDate")), "MMM d  h:mm tt")
 
                     Else
 
@@ -1495,7 +1485,7 @@ Partial Public Class FrmKeypad
                                         ' Get the shift information
                                         Dim idxShift As Double = r("PtrShift")
 
-                                        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, New Decimal(idxShift))
+                                        Me.taShift.FillByIdx(Me.TPDataSet.tblShift, idxShift)
                                         Dim dtShift As DataTable = Me.TPDataSet.tblShift
                                         Dim rowShift As DataRow
 
@@ -1508,8 +1498,8 @@ Partial Public Class FrmKeypad
                                         ' Get the rounding information
                                         Dim idxCompany As Double = r("PtrCompany")
 
-                                        Dim roundingType As Integer = CInt(Me.taCompany.GetRoundingType(CType(idxCompany, Decimal)))
-                                        Dim roundingMinutes As Integer = CInt(Me.taCompany.GetRoundingMinutes(CType(idxCompany, Decimal)))
+                                        Dim roundingType As Integer = CInt(Me.taCompany.GetRoundingType(idxCompany))
+                                        Dim roundingMinutes As Integer = CInt(Me.taCompany.GetRoundingMinutes(idxCompany))
                                         tTimeOut = TPRound(tTimeOut, tpPCMod.TPStatus.ClockIn, roundingType, roundingMinutes)
 
                                         Dim TotalMinutes As Integer = DateDiff(DateInterval.Minute, tTimeIn, tTimeOut)
@@ -2271,12 +2261,9 @@ Partial Public Class FrmKeypad
                     PicIN.Visible = False
                     PicOut.Visible = False
                 Else
-                    ' Check the family code.
-                    Dim FamilyCode As String = tpPCMod.tpiButton.Substring(0, 2)
                     ' The 16-character ROM ID is split into 2 characters of family code, 12 of ID
                     ' and 2 of CRC. Only the 12-character middle is matched against profiles and
                     ' the cloud badge list.
-                    Dim tpCRC_ As String = tpPCMod.tpiButton.Substring(14, 2)
                     iButtonID = tpPCMod.tpiButton.Substring(2, 12)
                     Dim dtMain As DataTable
                     If Not tpDataPath.Cloud Then
@@ -2300,7 +2287,7 @@ Partial Public Class FrmKeypad
                             ' than from the shift week. The arrow therefore reflects the latest
                             ' punch on record.
                             ClockDate = CDate("2010-01-01")
-                            Me.taTrans.FillByLastRecord(Me.TPDataSet.tblTransactions, New Decimal(idxProfile), ClockDate, Now())
+                            Me.taTrans.FillByLastRecord(Me.TPDataSet.tblTransactions, idxProfile, ClockDate, Now())
                             dtTrans = Me.TPDataSet.tblTransactions
 
                             If dtTrans.Rows.Count > 0 Then
@@ -2315,9 +2302,7 @@ Partial Public Class FrmKeypad
                                     PicOut.Visible = True
                                     PicOut.BringToFront()
                                 End If
-                                Dim tt As DateTime
-                                tt = dtTrans.Rows(0)("CalcAsTransDate")
-                                Line2 = "     " & Format(tt, "MMM d  h:mm tt")
+                                Line2 = "     " & Format(CDate(dtTrans.Rows(0)("CalcAsTransDate")), "MMM d  h:mm tt")
                             Else
                                 ' Display blank line
                                 Line2 = " "
@@ -2836,7 +2821,7 @@ Partial Public Class FrmKeypad
 
             Else
                 Try
-                    Dim pros As Process = System.Diagnostics.Process.Start(startInfo)
+                    System.Diagnostics.Process.Start(startInfo)
                 Catch ex As Exception
                     MsgBox("Failed to launch ZalvaRex Update Checker." & vbNewLine & vbNewLine & "Check to make sure that ZalvaRex Update Checker is installed on this computer.", vbExclamation)
                 End Try

@@ -195,16 +195,11 @@ Module tpPCMod
                 If System.IO.File.Exists(F) Then
                     Dim lineArr() As String
 
-                    Dim PC2700 As New dstpNetworkTableAdapters.tbl2700TableAdapter
-
-                    Dim Ret As Boolean
                     Dim mFileText As String = ""
 
                     'assumes that file exists.
 
-                    Ret = tpReadSecureFile(F, mFileText)
-
-                    If Ret Then
+                    If tpReadSecureFile(F, mFileText) Then
                         ' Splitting on Cr alone leaves the Lf of each CRLF at the start of the
                         ' next line. The Trim calls on field and value remove it.
                         lineArr = mFileText.Split(ControlChars.Cr)
@@ -716,8 +711,6 @@ Module tpPCMod
     Public Sub tpUpdateNetworkDatabase()
         Dim cmd As OleDb.OleDbCommand
         Dim cn As OleDbConnection
-
-        Dim tpSys As New dstpNetworkTableAdapters.tblSysTableAdapter()
         Dim strCreate As String
 
         Try
@@ -750,9 +743,7 @@ Module tpPCMod
     Public Function GetSoftwareVersion() As String
         Dim thisAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim name As System.Reflection.AssemblyName = thisAssembly.GetName()
-        Dim temp As String = name.Version.Major & "." & name.Version.Minor & "." & name.Version.Build
-
-        Return temp
+        Return name.Version.Major & "." & name.Version.Minor & "." & name.Version.Build
     End Function
 
     ''' <summary>
@@ -1198,18 +1189,18 @@ Module tpPCMod
                 "LAST NAME: " & tpPC.LastName & vbCrLf & _
                 "COMPANY NAME:" & tpPC.CompanyName & vbCrLf & _
                 "REGISTER DATE: " & tpPC.RegisterDate & vbCrLf & _
-                "ENABLE ID ENTRY: " & CType(tpPC.EnableIDEntry, String) & vbCrLf & _
-                "ENABLE IN OUT: " & CType(tpPC.EnableInOut, String) & vbCrLf & _
-                "ENABLE KEYPAD: " & CType(tpPC.EnableKeypad, String) & vbCrLf & _
-                "ENABLE MINIMIZE: " & CType(tpPC.EnableMinimize, String) & vbCrLf & _
-                "ENABLE MESSAGING: " & CType(tpPC.EnableMessaging, String) & vbCrLf & _
-                "ENABLE ONSTARTUP: " & CType(tpPC.EnableOnStartup, String) & vbCrLf & _
-                "ENABLE VIEW TRANS: " & CType(tpPC.EnableViewTrans, String) & vbCrLf & _
-                "ENABLE HOURS DISPLAY: " & CType(tpPC.DisplayHours, String) & vbCrLf & _
+                "ENABLE ID ENTRY: " & tpPC.EnableIDEntry & vbCrLf & _
+                "ENABLE IN OUT: " & tpPC.EnableInOut & vbCrLf & _
+                "ENABLE KEYPAD: " & tpPC.EnableKeypad & vbCrLf & _
+                "ENABLE MINIMIZE: " & tpPC.EnableMinimize & vbCrLf & _
+                "ENABLE MESSAGING: " & tpPC.EnableMessaging & vbCrLf & _
+                "ENABLE ONSTARTUP: " & tpPC.EnableOnStartup & vbCrLf & _
+                "ENABLE VIEW TRANS: " & tpPC.EnableViewTrans & vbCrLf & _
+                "ENABLE HOURS DISPLAY: " & tpPC.DisplayHours & vbCrLf & _
                 "ENABLE LOCATION: " & tpPC.LocationEnable & vbCrLf & _
-                "ENABLE PASSWORD: " & CType(tpPC.EnablePassword, String) & vbCrLf & _
-                "SECURE: " & CType(tpPC.Secure, String) & vbCrLf & _
-                "HOTKEY: " & CType(tpPC.HotKey, String) & vbCrLf & _
+                "ENABLE PASSWORD: " & tpPC.EnablePassword & vbCrLf & _
+                "SECURE: " & tpPC.Secure & vbCrLf & _
+                "HOTKEY: " & tpPC.HotKey & vbCrLf & _
                 "LOCATION: " & tpPC.Location & vbCrLf & _
                 "CLOCK NAME: " & tpPC.ClockName & vbCrLf & _
                 "DWP: " & tpPC.Password & vbCrLf & _

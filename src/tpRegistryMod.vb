@@ -115,7 +115,7 @@ Module tpRegistryMod
         Dim sPathCU As String
         sPathCU = "Software\ZalvaRex Corporation\Time and Attendance IV\PC"
         reg = Registry.CurrentUser.OpenSubKey("", True)
-        arr = sPathCU.Split(CType("\", Char))
+        arr = sPathCU.Split("\"c)
         Dim pPath As String = ""
         Dim ppPath As String = ""
         ' Empty segments are skipped and "Software" is taken to exist, so each missing level is
@@ -181,7 +181,7 @@ Module tpRegistryMod
         rkey = Registry.CurrentUser.OpenSubKey("", True)
         If RegType = "CurrentUser" Then
             'Check registry keys
-            arr = RegPath.Split(CType("\", Char))
+            arr = RegPath.Split("\"c)
             Dim pPath As String = ""
             Dim ppPath As String = ""
             For i = 0 To arr.GetUpperBound(0)

@@ -102,7 +102,6 @@ Module tpRemoteTimeMod
 	''' </summary>
 	Public Function GetFileRemoteTOD() As DateTime
 		Dim sTmpFile As String
-		Dim pathComputer As String
 		Dim datePath As String, filePath As String
 		Dim fp As System.IO.FileStream
 		
@@ -118,8 +117,7 @@ Module tpRemoteTimeMod
 
         ' This drops the drive letter and colon from Root: UNC "\\srv\share" with Root "F:\TA\"
         ' gives "\\srv\share\TA\Time".
-        pathComputer = tpDataPath.UNC & tpDataPath.Root.Substring(2) & "Time"
-        datePath = pathComputer
+        datePath = tpDataPath.UNC & tpDataPath.Root.Substring(2) & "Time"
         If Not System.IO.Directory.Exists(datePath) Then System.IO.Directory.CreateDirectory(datePath)
 
         ' One file per computer name, so clients sharing the folder do not use each other's file.
