@@ -1045,7 +1045,7 @@ Partial Public Class FrmKeypad
     Sub ProcessCloudOUT()
 
         Dim TransStr As String = ""
-        Dim fields(8) As String
+        Dim fields(4) As String
 
         ' The line layout is: status, user ID, time as yyyy-MM-dd HH:mm (minute precision),
         ' location, clock name, then a line break.
@@ -1055,8 +1055,6 @@ Partial Public Class FrmKeypad
         fields(3) = tpRemoteUser.LocationName & ","
         fields(4) = tpPC.ClockName & vbNewLine
 
-        ' String.Concat treats the unset array slots as empty, so the line has exactly five
-        ' fields.
         TransStr = String.Concat(fields)
         WriteCloudTrans(TransStr)
 
@@ -1154,7 +1152,7 @@ Partial Public Class FrmKeypad
     Sub ProcessCloudIN()
 
         Dim TransStr As String = ""
-        Dim fields(8) As String
+        Dim fields(4) As String
 
         fields(0) = "1,"
         fields(1) = tpRemoteUser.UserID.ToString() & ","
